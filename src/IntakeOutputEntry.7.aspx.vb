@@ -204,11 +204,11 @@ Partial Public Class NS_IntakeOutputEntry
                     Dim txtDate As HtmlInputText = CType(.FindControl("hddr_txtDate"), HtmlInputText)
                     ' Shows the selected day and the following day, both in dd/MM/yyyy, joined by
                     ' "-".
-                    txtDate.Value = hidSelDate.Value & "-" & outdate.AddDays(1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+                    txtDate.Value = hidSelDate.Value & "-" & outdate.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                 End With
                 With RptHead.Controls(0).Controls(0)
                     Dim txtDate As HtmlInputText = DirectCast(.FindControl("hddr_txtDate"), HtmlInputText)
-                    txtDate.Value = hidSelDate.Value & "-" & outdate.AddDays(1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+                    txtDate.Value = hidSelDate.Value & "-" & outdate.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                     ' The time-picker bounds run from 06:00 AM on the chosen day to 06:00 AM on
                     ' the next day. They are written month-first in the invariant culture, unlike
                     ' the dd/MM/yyyy display.
@@ -559,13 +559,13 @@ Partial Public Class NS_IntakeOutputEntry
                         Dim tdate2 As DateTime = CStr(objdto.INDATE.AddDays(1)) & " 05:59:00 " & "AM"
                         dblInTranflow = objBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString().Trim(), tdate, tdate2, False)
                         With rptr_InOutEntry.Controls(0).Controls(0)
-                            CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+                            CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                             If Not dtInout Is Nothing AndAlso dtInout.Rows.Count <> 0 Then
                                 CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInTranflow
                             End If
                         End With
                         With RptHead.Controls(0).Controls(0)
-                            CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
+                            CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                             If Not dtInout Is Nothing AndAlso dtInout.Rows.Count <> 0 Then
                                 CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInTranflow
                             End If

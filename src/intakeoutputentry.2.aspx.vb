@@ -47,13 +47,13 @@ Partial Public Class NS_IntakeOutputEntry
             ' From 6 AM onward the shift runs today to tomorrow, and before 6 AM it runs yesterday
             ' to today. At 03:00 on 10/05 the shift is 09/05 06:00 to 10/05 06:00.
             If dMinDate <= sDate And dMaxDate > sDate Then
-                oObjDto.IndDate = DateTime.Now.Date
+                oObjDto.INDATE = DateTime.Now.Date
                 ' These hidden bounds are month-first, unlike the day-first strings used elsewhere
                 ' on the page, so whatever reads them must parse MM/dd/yyyy.
                 hdnminDate.Value = DateTime.Now.Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
                 hdnmaxDate.Value = DateTime.Now.AddDays(1).Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
             Else
-                oObjDto.IndDate = DateTime.Now.AddDays(-1).Date
+                oObjDto.INDATE = DateTime.Now.AddDays(-1).Date
                 hdnminDate.Value = DateTime.Now.AddDays(-1).Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
                 hdnmaxDate.Value = DateTime.Now.Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
             End If
