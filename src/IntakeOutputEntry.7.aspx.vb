@@ -104,9 +104,9 @@ Partial Public Class NS_IntakeOutputEntry
                 hdrBladderItemOut.Visible = True
                 hdrBladdermlOut.Visible = True
 
-                ' The caption spans must equal the number of columns under each caption: 10 intake
+                ' The caption spans must equal the number of columns under each caption: 11 intake
                 ' and 11 output with bladder irrigation shown, against 9 and 9 without.
-                thCapIntake.ColSpan = 10
+                thCapIntake.ColSpan = 11
                 thCapOutput.ColSpan = 11
 
 
@@ -320,7 +320,7 @@ Partial Public Class NS_IntakeOutputEntry
                             dtEntryDetailrepeat = dtEntryDetailrepeat.Select("", "IntakeTime").CopyToDataTable()
                         End If
 
-                        dtInfusion = objBLL.GetInfutionforIntake(dtTrans, dtTrans.AddDays(1), Request("IpNo"), objdto.SLNO)
+                        dtInfusion = objBLL.GetInfutionforIntake(objdto.INDATE, objdto.INDATE.AddDays(1), Request("IpNo"), objdto.SLNO)
                         Dim dblInOralItem, dbltotforparent, dbltotforOther, dbltotInDrain As Double
                         Dim dblDrainOutStat, dbltotOutStat, dblTotOtherOutStat, dblNGTOutTot As Double
                         Dim dblbralditemin, dblbladditemout As Double

@@ -82,9 +82,9 @@ Partial Class NS_IntakeOutputEntry
                 hdrBladdermlIn.Visible = True
                 hdrBladderItemOut.Visible = True
                 hdrBladdermlOut.Visible = True
-                ' With the bladder columns shown, the intake caption spans 10 columns and the
+                ' With the bladder columns shown, the intake caption spans 11 columns and the
                 ' output caption 11.
-                thCapIntake.ColSpan = 10
+                thCapIntake.ColSpan = 11
                 thCapOutput.ColSpan = 11
             Else
                 thBladderIn.Visible = False

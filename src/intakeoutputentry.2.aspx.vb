@@ -23,9 +23,6 @@ Partial Public Class NS_IntakeOutputEntry
             oObjDto.IPNO = Request.QueryString("IpNo").ToString
             Dim infusiontransQty As Double = 0
 
-            ' The selected date is always today's calendar date, even when the shift began
-            ' yesterday.
-            hidSelDate.Value = DateTime.Now.ToString("dd/MM/yyyy")
             Dim sDate As DateTime
             ' The current time and both shift bounds are written with the invariant culture and
             ' read back with the same 12-hour pattern, so seconds are dropped and "tt" decides AM
@@ -57,6 +54,8 @@ Partial Public Class NS_IntakeOutputEntry
                 hdnminDate.Value = DateTime.Now.AddDays(-1).Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
                 hdnmaxDate.Value = DateTime.Now.Date.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00 AM"
             End If
+            ' The selected date is the day the current shift began.
+            hidSelDate.Value = oObjDto.INDATE.ToString("dd/MM/yyyy")
 
             ION_DT = oObjBll.GetInOutSummary(oObjDto, True)
 
@@ -118,9 +117,9 @@ Partial Public Class NS_IntakeOutputEntry
                 txt_PatWeight.Value = ION_DT.Rows(0).Item("WEIGHT")
 
                 DtInOutEntryDetails = oObjBll.GetInoutEntryDetails(oObjDto, False)
-                ' The infusion query takes today's and tomorrow's calendar dates as they are,
-                ' whichever shift branch was chosen above, and is keyed to the summary's SLNO.
-                oInfusionTransDt = oObjBll.GetInfutionforIntake(DateTime.Now.Date, DateTime.Now.AddDays(1).Date, Request("IpNo"), oObjDto.SLNO)
+                ' The infusion query takes the chart day chosen above and is keyed to the
+                ' summary's SLNO.
+                oInfusionTransDt = oObjBll.GetInfutionforIntake(oObjDto.INDATE, oObjDto.INDATE.AddDays(1), Request("IpNo"), oObjDto.SLNO)
                 For i = 0 To DtInOutEntryDetails.Rows.Count - 1
                     Dim oralIntakeSubTotal As Double = 0
                     Dim ParentalInSubTot As Double = 0
@@ -364,7 +363,7 @@ Partial Public Class NS_IntakeOutputEntry
                 CalculateRepeaterBalance()
             Else
                 ' With no summary record there is no SLNO, so an empty one is passed.
-                oInfusionTransDt = oObjBll.GetInfutionforIntake(DateTime.Now.Date, DateTime.Now.AddDays(1).Date, Request("IpNo"), "")
+                oInfusionTransDt = oObjBll.GetInfutionforIntake(oObjDto.INDATE, oObjDto.INDATE.AddDays(1), Request("IpNo"), "")
                 If oInfusionTransDt.Rows.Count > 0 Then
 
                     For i As Integer = 0 To oInfusionTransDt.Rows.Count - 1
