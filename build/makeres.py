@@ -2,8 +2,8 @@
 """Builds the page's Win32 string resource (.res, ID 101, type 0xEBB) from the markup file.
 
 The markup file holds the slices of the resource in order, each after a marker line
-'<!--#slice OFFSET SIZE-->'. Each slice is padded with spaces to its size; the slices must be
-contiguous from offset 0.
+'<!--#slice OFFSET SIZE-->'. Each slice is padded with spaces to its size, at its '<!--#pad-->'
+mark or else at its end; the slices must be contiguous from offset 0.
 """
 import re
 import struct
@@ -17,12 +17,15 @@ for i in range(1, len(parts), 3):
     offset, size, body = int(parts[i]), int(parts[i + 1]), parts[i + 2]
     if body.endswith("\n"):
         body = body[:-1]
-    raw = body.encode("ascii")
+    if "<!--#pad-->" not in body:
+        body += "<!--#pad-->"
+    head, tail = body.split("<!--#pad-->")
+    raw = (head + tail).encode("ascii")
     if offset != len(data):
         sys.exit(f"{source}: slice {offset} should start at {len(data)}")
     if len(raw) > size:
         sys.exit(f"{source}: slice {offset} is {len(raw)} bytes, more than its {size}")
-    data += raw + b" " * (size - len(raw))
+    data += (head + " " * (size - len(raw)) + tail).encode("ascii")
 
 
 def entry(res_type, res_id, flags, payload):
