@@ -2,7 +2,7 @@
 # Builds the page into site/bin and brings the page's third-party script and CSS from npm.
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
-dotnet build "$root/src/App.vbproj" -c Release -o "$root/site/bin" -nologo -v q
+dotnet build "$root/src/App.vbproj" -c Release -o "$root/site/bin" -nologo -v q -clp:ErrorsOnly
 cd "$root/build"
 npm install --no-audit --no-fund --silent
 mkdir -p "$root/site/js" "$root/site/jqueryui/css/cupertino"

@@ -1,6 +1,7 @@
 #!/usr/bin/env bash
 # Starts the store (a PostgreSQL cluster in .run/pg, seeded on first start), the page under
 # fastcgi-mono-server4 and nginx in front of it, all on 127.0.0.1, and prints the page's address.
+# With --reset the store is loaded anew from db/schema.sql and db/seed.sql.
 set -euo pipefail
 root=$(cd "$(dirname "$0")" && pwd)
 run="$root/.run"
@@ -17,6 +18,9 @@ as_pg "$pgbin/pg_ctl" -D "$run/pg" -l "$run/pg.log" -w -o "-p 5433 -k $run -c li
     as_pg "$pgbin/pg_ctl" -D "$run/pg" -l "$run/pg.log" -w -o "-p 5433 -k $run -c listen_addresses=127.0.0.1" start >/dev/null
 if [ -n "${fresh:-}" ]; then
     psql -q -h 127.0.0.1 -p 5433 -U postgres -c "CREATE ROLE cas LOGIN PASSWORD 'cas'" -c "CREATE DATABASE cas OWNER cas"
+fi
+if [ -n "${fresh:-}" ] || [ "${1:-}" = --reset ]; then
+    psql -q -h 127.0.0.1 -p 5433 -U cas -d cas -c "DROP SCHEMA public CASCADE" -c "CREATE SCHEMA public" 2>/dev/null
     for f in schema seed; do psql -q -v ON_ERROR_STOP=1 -h 127.0.0.1 -p 5433 -U cas -d cas -f "$root/db/$f.sql"; done
 fi
 if ! pgrep -f "fastcgi-mono-server4.*$root/site" >/dev/null; then

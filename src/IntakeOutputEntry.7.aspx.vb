@@ -174,7 +174,7 @@ Partial Public Class NS_IntakeOutputEntry
                     If rptr_InOutEntry.Items.Count > 0 Then
                         hdnPageState.Value = "E"
                     End If
-                Else
+                ElseIf errortxt = "" Then
                     objFn.RunScript(Me, "ShowError('Warning','Error, cannot Save')", False)
                 End If
             ElseIf hdnPageState.Value = "E" Then
