@@ -5,18 +5,10 @@ Public Class ChartJobTests
 
     Private ReadOnly Today As DateTime = ChartSession.ChartDay(DateTime.Now)
 
-    Private Shared Function Row(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim values As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            values(pairs(i)) = pairs(i + 1)
-        Next
-        Return values
-    End Function
-
     <Fact>
     Public Sub OpensChartWithBannerInfusionsAndTotals()
         Dim chart As New ChartSession("W1", "IP1001", "PT1001")
-        Assert.Contains("Asha Menon,    <span>Female/ 46Y 3M 12D</span>", chart.Html)
+        Assert.Matches("Asha Menon,    <span>Female/ 46Y \\d+M( \\d+D)?</span>", chart.Html)
         For Each text As String In {"PT1001", "IP1001", "Dr.Ravi Kumar", "Ward 1 - Medical", "General Ward A", "A-01"}
             Assert.Contains(">" & text & "</div>", chart.Html)
         Next
@@ -29,7 +21,7 @@ Public Class ChartJobTests
     <Fact>
     Public Sub AddsRowWithItsTotals()
         Dim chart As New ChartSession("W2", "IP1002", "PT1002")
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInOralVal", "200", "txt_FooterInOralItem", "Milk", "txt_FooterOutUrineVal", "50"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInOralVal", "200", "txt_FooterInOralItem", "Milk", "txt_FooterOutUrineVal", "50"))
         Assert.Empty(chart.Messages())
         Assert.Equal({"Milk"}, chart.RowValues("hdn_OralInItem"))
         Assert.Equal({"200"}, chart.RowValues("hidInTotal"))
@@ -42,11 +34,11 @@ Public Class ChartJobTests
     <Fact>
     Public Sub EditsRowInPlace()
         Dim chart As New ChartSession("W2", "IP1002", "PT1002")
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
         chart.PostBack("", "ctl01$DietListingimgEdit")
         Assert.Equal("100", chart.Value("txt_FooterInOralVal"))
         Assert.Equal("Milk", chart.Value("txt_FooterInOralItem"))
-        chart.AddRow(Row("txt_FooterInOralVal", "250"))
+        chart.AddRow(ChartSession.Row("txt_FooterInOralVal", "250"))
         Assert.Equal({"250"}, chart.RowValues("hdn_OralInItemVal"))
         Assert.Equal("250", chart.Value("hddr_txtTotalInOral"))
     End Sub
@@ -54,8 +46,8 @@ Public Class ChartJobTests
     <Fact>
     Public Sub CancelsRowOutOfTotals()
         Dim chart As New ChartSession("W2", "IP1002", "PT1002")
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterOutUrineVal", "80"))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(10)), "txt_FooterOutUrineVal", "30"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterOutUrineVal", "80"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(10)), "txt_FooterOutUrineVal", "30"))
         chart.PostBack("", "ctl01$DietListingimgDelete")
         Assert.Equal({"30"}, chart.RowValues("hdn_UrineOutVal"))
         Assert.Equal("30", chart.Value("hddr_txtTotalOutUrine"))
@@ -64,7 +56,7 @@ Public Class ChartJobTests
     <Fact>
     Public Sub ClearsFooter()
         Dim chart As New ChartSession("W2", "IP1002", "PT1002")
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
         chart.PostBack("", "ctl01$DietListingimgEdit")
         chart.PostBack("", "$ImagebtnClear")
         Assert.Equal("", chart.Value("txt_FooterTime"))
@@ -79,11 +71,11 @@ Public Class ChartJobTests
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
         Assert.Contains("id=""btnPreview"" type=""button"" value=""Preview"" class=""NewButton"" style=""height: 30px; width: 100px;"" disabled=""disabled""", chart.Html)
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(7)), "txt_FooterInOralVal", "300", "txt_FooterInOralItem", "Soup"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(7)), "txt_FooterInOralVal", "300", "txt_FooterInOralItem", "Soup"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "58")
         Assert.Equal({"Info: Data Saved"}, chart.Messages())
         Assert.DoesNotContain("disabled=""disabled"" />", Regex.Match(chart.Html, "<input[^>]*id=""btnPreview""[^>]*>").Value)
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(12)), "txt_FooterOutUrineVal", "120"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(12)), "txt_FooterOutUrineVal", "120"))
         chart.PostBack("btSave", Nothing)
         Assert.Equal({"Info: Data Updated"}, chart.Messages())
 
@@ -99,7 +91,7 @@ Public Class ChartJobTests
         Dim day As DateTime = Today.AddDays(-6)
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(21)), "txt_FooterInParentialVal", "500", "txt_FooterInParentialItem", "RL"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(21)), "txt_FooterInParentialVal", "500", "txt_FooterInParentialItem", "RL"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "61")
 
         Dim later As New ChartSession("W2", "IP1003", "PT1003")

@@ -4,26 +4,18 @@ Public Class ChartRuleTests
 
     Private ReadOnly Today As DateTime = ChartSession.ChartDay(DateTime.Now)
 
-    Private Shared Function Row(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
-        Dim values As New Dictionary(Of String, String)
-        For i As Integer = 0 To pairs.Length - 1 Step 2
-            values(pairs(i)) = pairs(i + 1)
-        Next
-        Return values
-    End Function
-
     <Fact>
     Public Sub AddRowRefusesMissingOrOutOfDayTimeAndAmountWithoutItem()
         Dim chart As New ChartSession("W2", "IP1002", "PT1002")
-        chart.AddRow(Row("txt_FooterTime", ""))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ""))
         Assert.Equal({"Warning: Time Not selected"}, chart.Messages())
-        chart.AddRow(Row("txt_FooterTime", "14/12/2026 14:30"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", "14/12/2026 14:30"))
         Assert.Equal({"Warning: Time Format Mismatch"}, chart.Messages())
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddDays(2).AddHours(9))))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddDays(2).AddHours(9))))
         Assert.Equal({"Warning: Select Time In Selected Date"}, chart.Messages())
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInParentialVal", "100"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInParentialVal", "100"))
         Assert.Equal({"Warning: Select or enter parenteral items !."}, chart.Messages())
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInParentialVal", "0", "txt_FooterOutItemOtherVal", "40"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(9)), "txt_FooterInParentialVal", "0", "txt_FooterOutItemOtherVal", "40"))
         Assert.Equal({"Warning: Select or enter other output items !."}, chart.Messages())
         Assert.Empty(chart.RowValues("hdnItemId"))
     End Sub
@@ -35,13 +27,13 @@ Public Class ChartRuleTests
         Assert.Equal({"Warning: Enter Items"}, chart.Messages())
         Dim day As DateTime = Today.AddDays(-2)
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(10)), "txt_FooterOutUrineVal", "90"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(10)), "txt_FooterOutUrineVal", "90"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "")
         Assert.Equal({"Warning: Enter Weight"}, chart.Messages())
 
         chart.Open("/NS/IntakeOutputEntry.aspx?IpNo=IP1002&Pt_No=PT1002&WTMANDNOTREQ=Y")
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(10)), "txt_FooterOutUrineVal", "90"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(10)), "txt_FooterOutUrineVal", "90"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "")
         Assert.Equal({"Info: Data Saved"}, chart.Messages())
     End Sub
@@ -53,7 +45,7 @@ Public Class ChartRuleTests
         Dim second As New ChartSession("W2", "IP1002", "PT1002")
         For Each chart As ChartSession In {first, second}
             chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-            chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(11)), "txt_FooterInOralVal", "50", "txt_FooterInOralItem", "Tea"))
+            chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(11)), "txt_FooterInOralVal", "50", "txt_FooterInOralItem", "Tea"))
         Next
         first.PostBack("btSave", Nothing, "txt_PatWeight", "70")
         second.PostBack("btSave", Nothing, "txt_PatWeight", "70")
@@ -67,7 +59,7 @@ Public Class ChartRuleTests
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
         Assert.Equal(day.ToString("MM/dd/yyyy", Globalization.CultureInfo.InvariantCulture) & " 06:00 AM", chart.Value("hdnminDate"))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddDays(1).AddHours(3)), "txt_FooterInOralVal", "75", "txt_FooterInOralItem", "Milk"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddDays(1).AddHours(3)), "txt_FooterInOralVal", "75", "txt_FooterInOralItem", "Milk"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "59")
         Assert.Equal({"Info: Data Saved"}, chart.Messages())
         Assert.Contains(ChartSession.Day(day) & " 59 75 0 0 75", New ChartSession("W2", "IP1003", "PT1003").History())
@@ -78,8 +70,8 @@ Public Class ChartRuleTests
         Dim day As DateTime = Today.AddDays(-3)
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
         chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(8)), "txt_FooterInOralVal", "200", "txt_FooterInOralItem", "Milk"))
-        chart.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(9)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(8)), "txt_FooterInOralVal", "200", "txt_FooterInOralItem", "Milk"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(9)), "txt_FooterInOralVal", "100", "txt_FooterInOralItem", "Milk"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "60")
         chart.PostBack("", "ctl01$DietListingimgDelete")
         chart.PostBack("btSave", Nothing)
@@ -101,7 +93,7 @@ Public Class ChartRuleTests
         Dim shown As New ChartSession("W1", "IP1002", "PT1002")
         Assert.Matches("id=""rptr_InOutEntry_ctl00_thCapIntake""[^>]*colspan=""11""", shown.Html)
         shown.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
-        shown.AddRow(Row("txt_FooterTime", ChartSession.Time(day.AddHours(9)), "txt_FooterInBladderVal", "400", "txt_FooterInBladderItem", "NSI",
+        shown.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(9)), "txt_FooterInBladderVal", "400", "txt_FooterInBladderItem", "NSI",
                          "txt_FooterBladderOutVal", "350", "txt_FooterBladderOutItem", "Ret"))
         Assert.Equal("400", shown.Value("hddr_txtBladderIrrgIn"))
         shown.PostBack("btSave", Nothing, "txt_PatWeight", "64")

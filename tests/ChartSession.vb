@@ -85,6 +85,15 @@ Public Class ChartSession
         Take(client.PostAsync(New Uri(address, action), New FormUrlEncodedContent(form)).Result)
     End Sub
 
+    ''' <summary>A footer's values from pairs of a box's name and its value.</summary>
+    Public Shared Function Row(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
+        Dim values As New Dictionary(Of String, String)
+        For i As Integer = 0 To pairs.Length - 1 Step 2
+            values(pairs(i)) = pairs(i + 1)
+        Next
+        Return values
+    End Function
+
     ''' <summary>Adds a row from the entry list's footer, with the totals its script computes.</summary>
     Public Sub AddRow(ByVal values As Dictionary(Of String, String))
         Dim intake As Double = {"txtIntakeNGTItem", "txt_FooterInOralVal", "txt_FooterInParentialVal", "txt_FooterInOtherVal"}.Sum(Function(n) Amount(values, n))

@@ -76,7 +76,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
             dto.INDATE = firstTime.AddHours(-6).Date
             Using connection As NpgsqlConnection = DataAccess.Open(), transaction As NpgsqlTransaction = connection.BeginTransaction()
                 If DataAccess.Command(connection, "SELECT 1 FROM io_chart WHERE ip_no = @p0 AND in_date = @p1", {dto.IPNO, dto.INDATE}).ExecuteScalar() IsNot Nothing Then
-                    Throw New Exception("A chart is already saved for this patient on " & dto.INDATE.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), New Exception("Validation"))
+                    Throw SecondChartRefused(dto.INDATE)
                 End If
                 dto.SLNO = CStr(DataAccess.Command(connection,
                     "INSERT INTO io_chart (ip_no, in_date, weight, ora_sum, par_sum, oth_sum, ngt_sum, drain_sum, uri_sum, othop_sum, ngtout_sum, " &
@@ -99,7 +99,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Using connection As NpgsqlConnection = DataAccess.Open(), transaction As NpgsqlTransaction = connection.BeginTransaction()
                 Dim newDate As Object = If(dto.INDATE = DateTime.MinValue, Nothing, CObj(dto.INDATE))
                 If newDate IsNot Nothing AndAlso DataAccess.Command(connection, "SELECT 1 FROM io_chart WHERE ip_no = (SELECT ip_no FROM io_chart WHERE slno = @p0) AND in_date = @p1 AND slno <> @p0", {CInt(dto.SLNO), newDate}).ExecuteScalar() IsNot Nothing Then
-                    Throw New Exception("A chart is already saved for this patient on " & dto.INDATE.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), New Exception("Validation"))
+                    Throw SecondChartRefused(dto.INDATE)
                 End If
                 Dim updated As Integer = DataAccess.Command(connection,
                     "UPDATE io_chart SET weight = @p1, ora_sum = @p2, par_sum = @p3, oth_sum = @p4, ngt_sum = @p5, drain_sum = @p6, uri_sum = @p7, " &
@@ -114,6 +114,11 @@ Namespace Cylaza.Sysatro.CAS.Domain
                 transaction.Commit()
             End Using
             Return True
+        End Function
+
+        ''' <summary>The business rule's refusal of a second chart for a patient's day.</summary>
+        Private Shared Function SecondChartRefused(ByVal day As DateTime) As Exception
+            Return New Exception("A chart is already saved for this patient on " & day.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), New Exception("Validation"))
         End Function
 
         ''' <summary>Updates a row that carries an INSLNO, else inserts it into chart dto.SLNO.</summary>
