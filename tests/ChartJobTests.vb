@@ -8,7 +8,7 @@ Public Class ChartJobTests
     <Fact>
     Public Sub OpensChartWithBannerInfusionsAndTotals()
         Dim chart As New ChartSession("W1", "IP1001", "PT1001")
-        Assert.Matches("Asha Menon,    <span>Female/ 46Y \\d+M( \\d+D)?</span>", chart.Html)
+        Assert.Matches("Asha Menon,    <span>Female/ 46Y \d+M( \d+D)?</span>", chart.Html)
         For Each text As String In {"PT1001", "IP1001", "Dr.Ravi Kumar", "Ward 1 - Medical", "General Ward A", "A-01"}
             Assert.Contains(">" & text & "</div>", chart.Html)
         Next
