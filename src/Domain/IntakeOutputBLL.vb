@@ -75,9 +75,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Dim firstTime As DateTime = If(dto.InOutItem.Count > 0, dto.InOutItem(0).INTIME, DateTime.Now)
             dto.INDATE = firstTime.AddHours(-6).Date
             Using connection As NpgsqlConnection = DataAccess.Open(), transaction As NpgsqlTransaction = connection.BeginTransaction()
-                If DataAccess.Command(connection, "SELECT 1 FROM io_chart WHERE ip_no = @p0 AND in_date = @p1", {dto.IPNO, dto.INDATE}).ExecuteScalar() IsNot Nothing Then
-                    Throw SecondChartRefused(dto.INDATE)
-                End If
+                RefuseSecondChart(connection, dto)
                 dto.SLNO = CStr(DataAccess.Command(connection,
                     "INSERT INTO io_chart (ip_no, in_date, weight, ora_sum, par_sum, oth_sum, ngt_sum, drain_sum, uri_sum, othop_sum, ngtout_sum, " &
                     "inbladder_sum, outbladder_sum, intake_ngt_sum, balance, us_code) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8, @p9, @p10, @p11, @p12, @p13, @p14, @p15) RETURNING slno",
@@ -98,9 +96,7 @@ Namespace Cylaza.Sysatro.CAS.Domain
         Public Function UpdateIntakeOutputEntry(ByVal dto As IntakeOutputDto) As Boolean
             Using connection As NpgsqlConnection = DataAccess.Open(), transaction As NpgsqlTransaction = connection.BeginTransaction()
                 Dim newDate As Object = If(dto.INDATE = DateTime.MinValue, Nothing, CObj(dto.INDATE))
-                If newDate IsNot Nothing AndAlso DataAccess.Command(connection, "SELECT 1 FROM io_chart WHERE ip_no = (SELECT ip_no FROM io_chart WHERE slno = @p0) AND in_date = @p1 AND slno <> @p0", {CInt(dto.SLNO), newDate}).ExecuteScalar() IsNot Nothing Then
-                    Throw SecondChartRefused(dto.INDATE)
-                End If
+                If newDate IsNot Nothing Then RefuseSecondChart(connection, dto)
                 Dim updated As Integer = DataAccess.Command(connection,
                     "UPDATE io_chart SET weight = @p1, ora_sum = @p2, par_sum = @p3, oth_sum = @p4, ngt_sum = @p5, drain_sum = @p6, uri_sum = @p7, " &
                     "othop_sum = @p8, ngtout_sum = @p9, inbladder_sum = @p10, outbladder_sum = @p11, intake_ngt_sum = @p12, balance = @p13, " &
@@ -116,10 +112,17 @@ Namespace Cylaza.Sysatro.CAS.Domain
             Return True
         End Function
 
-        ''' <summary>The business rule's refusal of a second chart for a patient's day.</summary>
-        Private Shared Function SecondChartRefused(ByVal day As DateTime) As Exception
-            Return New Exception("A chart is already saved for this patient on " & day.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), New Exception("Validation"))
-        End Function
+        ''' <summary>
+        ''' The business rule: one chart a patient and day. Another chart than dto.SLNO on dto.INDATE
+        ''' is refused with a Validation error whose message is the warning.
+        ''' </summary>
+        Private Shared Sub RefuseSecondChart(ByVal connection As NpgsqlConnection, ByVal dto As IntakeOutputDto)
+            If DataAccess.Command(connection, "SELECT 1 FROM io_chart WHERE ip_no = @p0 AND in_date = @p1 AND slno::text IS DISTINCT FROM @p2",
+                                  {dto.IPNO, dto.INDATE, dto.SLNO}).ExecuteScalar() IsNot Nothing Then
+                Throw New Exception("A chart is already saved for this patient on " & dto.INDATE.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture), New Exception("Validation"))
+            End If
+        End Sub
+
 
         ''' <summary>Updates a row that carries an INSLNO, else inserts it into chart dto.SLNO.</summary>
         Private Sub SaveRow(ByVal connection As NpgsqlConnection, ByVal dto As IntakeOutputDto, ByVal row As IntakeOuttakeItemsClass)
