@@ -69,7 +69,7 @@ Public Class ChartJobTests
     Public Sub SavesNewChartThenUpdatesIt()
         Dim day As DateTime = Today.AddDays(-4)
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
-        chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
+        chart.LoadDay(day)
         Assert.Contains("id=""btnPreview"" type=""button"" value=""Preview"" class=""NewButton"" style=""height: 30px; width: 100px;"" disabled=""disabled""", chart.Html)
         chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(7)), "txt_FooterInOralVal", "300", "txt_FooterInOralItem", "Soup"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "58")
@@ -80,7 +80,7 @@ Public Class ChartJobTests
         Assert.Equal({"Info: Data Updated"}, chart.Messages())
 
         Dim reopened As New ChartSession("W2", "IP1003", "PT1003")
-        reopened.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
+        reopened.LoadDay(day)
         Assert.Equal({"Soup", ""}, reopened.RowValues("hdn_OralInItem"))
         Assert.Equal("58", reopened.Value("txt_PatWeight"))
         Assert.Equal("180", reopened.Value("hddr_txtTotalInOutBalance"))
@@ -90,7 +90,7 @@ Public Class ChartJobTests
     Public Sub OpensEarlierDayFromHistoryAndGoesBackToToday()
         Dim day As DateTime = Today.AddDays(-6)
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
-        chart.PostBack("btnLoad", Nothing, "hidSelDate", ChartSession.Day(day))
+        chart.LoadDay(day)
         chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(21)), "txt_FooterInParentialVal", "500", "txt_FooterInParentialItem", "RL"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "61")
 

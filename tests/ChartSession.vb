@@ -85,6 +85,11 @@ Public Class ChartSession
         Take(client.PostAsync(New Uri(address, action), New FormUrlEncodedContent(form)).Result)
     End Sub
 
+    ''' <summary>Loads a chart day, as choosing it in the header's date box does.</summary>
+    Public Sub LoadDay(ByVal value As DateTime)
+        PostBack("btnLoad", Nothing, "hidSelDate", Day(value))
+    End Sub
+
     ''' <summary>A footer's values from pairs of a box's name and its value.</summary>
     Public Shared Function Row(ByVal ParamArray pairs() As String) As Dictionary(Of String, String)
         Dim values As New Dictionary(Of String, String)

@@ -123,7 +123,6 @@ Namespace Cylaza.Sysatro.CAS.Domain
             End If
         End Sub
 
-
         ''' <summary>Updates a row that carries an INSLNO, else inserts it into chart dto.SLNO.</summary>
         Private Sub SaveRow(ByVal connection As NpgsqlConnection, ByVal dto As IntakeOutputDto, ByVal row As IntakeOuttakeItemsClass)
             Dim values() As Object = {CInt(dto.SLNO), row.INTIME, If(String.IsNullOrEmpty(row.IN_CANCEL), "N", row.IN_CANCEL),
