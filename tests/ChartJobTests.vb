@@ -107,4 +107,26 @@ Public Class ChartJobTests
         Assert.Equal(ChartSession.Day(Today), later.Value("hidSelDate"))
     End Sub
 
+    <Fact>
+    Public Sub PicksItemFromMasterAndSavesItsCode()
+        Dim day As DateTime = Today.AddDays(-9)
+        Dim chart As New ChartSession("W2", "IP1002", "PT1002")
+        chart.Open("/NS/IntakeOutputItems.axd?category=SECONDIN&term=normal%20s")
+        Dim list As String = chart.Html
+        Assert.Matches("^\[\{""label"":""Normal Saline 0.9%"",""code"":\d+\}\]$", list)
+        Dim code As String = Regex.Match(list, """code"":(\d+)").Groups(1).Value
+
+        chart.Open("/NS/IntakeOutputEntry.aspx?IpNo=IP1002&Pt_No=PT1002")
+        chart.LoadDay(day)
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(10)), "txt_FooterInParentialVal", "100",
+                                      "txt_FooterInParentialItem", "Normal Saline 0.9%", "hdn_FooterInParentialItemCode", code))
+        chart.PostBack("btSave", Nothing, "txt_PatWeight", "64")
+        Dim reopened As New ChartSession("W2", "IP1002", "PT1002")
+        reopened.LoadDay(day)
+        Assert.Equal({"Normal Saline 0.9%"}, reopened.RowValues("hdn_ParentInItem"))
+        Assert.Equal({code}, reopened.RowValues("hdn_ParentInItemCode"))
+        reopened.Open("/NS/IntakeOutputItems.axd?category=SECONDIN&term=normal%20s")
+        Assert.Equal(list, reopened.Html)
+    End Sub
+
 End Class
