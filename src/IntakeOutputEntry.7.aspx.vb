@@ -452,6 +452,8 @@ Partial Public Class NS_IntakeOutputEntry
                             dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
 
                             drEntrytbl.Item("ItemInOutBal") = dblItemBal
+                            drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString)
+                            drEntrytbl.Item("OutTotal") = dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout
                             drEntrytbl.Item("Remarks") = dtEntryDetailrepeat.Rows(captiontemp).Item("IOC_REMARKS")
                             tblEntyrepeat.Rows.Add(drEntrytbl)
                         Next
@@ -536,6 +538,8 @@ Partial Public Class NS_IntakeOutputEntry
                                 ' equals ITN_QTY; an infusion of 500 gives a balance of 500.
                                 intotal = OralItemVal + parentVal + otherOut + IntakeVal - (othBal + drainOutVal + blbalance + othVal + ngtOut + blVal)
                                 drEntrytbl.Item("ItemInOutBal") = intotal
+                                drEntrytbl.Item("InTotal") = OralItemVal + parentVal + otherOut + IntakeVal
+                                drEntrytbl.Item("OutTotal") = othBal + drainOutVal + blbalance + othVal + ngtOut + blVal
                                 drEntrytbl.Item("InfusionCheck") = dtInfusion.Rows(itemSlCount).Item("ITN_SLNO")
 
                                 tblEntyrepeat.Rows.Add(drEntrytbl)
