@@ -19,3 +19,6 @@ INSERT INTO io_item (category, item) VALUES
 INSERT INTO infusion (ip_no, item, start_time, qty)
 SELECT 'IP1001', t.item, (now() - interval '6 hours')::date + interval '6 hours' + t.offs, t.qty
 FROM (VALUES ('Normal Saline 0.9%', interval '2 hours', 500.0), ('Dextrose 5%', interval '4 hours 30 minutes', 250.0)) AS t(item, offs, qty);
+-- An infusion of IP1003 on the chart day before, which has no chart.
+INSERT INTO infusion (ip_no, item, start_time, qty)
+VALUES ('IP1003', 'Ringer Lactate', (now() - interval '6 hours')::date - 1 + interval '14 hours', 400.0);

@@ -479,6 +479,8 @@ Partial Public Class NS_IntakeOutputEntry
 
                         drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotReg + NOTOT + TotOutOth)
                         drEntry("InfusionCheck") = dtInfusion.Rows(i)("ITN_SLNO")
+                        drEntry("InTotal") = TotOral + TotPar + TotIn + TotBlad
+                        drEntry("OutTotal") = TotOut + TotDrain + TotUrine + TotOutOth + NOTOT + TotReg
 
                         dtEntry.Rows.Add(drEntry)
                     Next

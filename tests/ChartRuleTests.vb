@@ -116,4 +116,13 @@ Public Class ChartRuleTests
         Assert.Equal("750", reopened.Value("hddr_txtTotalInParentral"))
     End Sub
 
+    <Fact>
+    Public Sub DayWithoutChartShowsItsInfusionsWithTheirTotals()
+        Dim chart As New ChartSession("W2", "IP1003", "PT1003")
+        chart.LoadDay(Today.AddDays(-1))
+        Assert.Equal({"Ringer Lactate"}, chart.RowValues("hdn_ParentInItem"))
+        Assert.Equal({"400"}, chart.RowValues("hidInTotal"))
+        Assert.Equal({"0"}, chart.RowValues("hidOutTotal"))
+    End Sub
+
 End Class
