@@ -154,6 +154,7 @@ Partial Class NS_IntakeOutputEntry
                         objval.RunScript(Me, "ResetRepeater()", False)
                         objval.RunScript(Me, "Initializedatepicker();", True)
                         objval.RunScript(Me, "DivlistHeight();", False)
+                        Exit Sub
                     End Try
                 End If
 

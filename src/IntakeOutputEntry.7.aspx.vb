@@ -420,7 +420,7 @@ Partial Public Class NS_IntakeOutputEntry
                                 drEntrytbl.Item("NGTOutVal") = ""
                             End If
 
-                            dblNGTOutTot = CDbl(dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT"))
+                            dblNGTOutTot = CDbl(If(IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")), 0, dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")))
                             If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM")) Then
                                 drEntrytbl.Item("BladderInItem") = objBLL.GetInOutItem("", "", "FIRSTIN", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM").ToString, "").Rows(0).Item("ITEM")
                                 drEntrytbl.Item("BladderInItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM")
@@ -446,10 +446,10 @@ Partial Public Class NS_IntakeOutputEntry
                             ' entry detail.
                             drEntrytbl.Item("InfusionCheck") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITN_SLNO")
 
-                            ' Intake (oral, parenteral, other, bladder in) minus output (the
-                            ' remaining amounts). For example, 200 + 100 + 0 + 0 − (0 + 50 + 150 +
-                            ' 0 + 0 + 0) = 100.
-                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
+                            ' Intake (oral, parenteral, other, bladder in, NGT) minus output (the
+                            ' remaining amounts). For example, 200 + 100 + 0 + 0 + 0 − (0 + 50 +
+                            ' 150 + 0 + 0 + 0) = 100.
+                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString) - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
 
                             drEntrytbl.Item("ItemInOutBal") = dblItemBal
                             drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString)

@@ -146,7 +146,7 @@ Partial Public Class NS_IntakeOutputEntry
                     dr("InOutTime") = DtInOutEntryDetails.Rows(i).Item("INTIME")
                     dr("IntakeNGT") = DtInOutEntryDetails.Rows(i).Item("ION_INTAKENGT").ToString
                     ' Val turns an empty or non-numeric NGT intake into 0. NGT intake is added to
-                    ' InTotal but not to ItemInOutBal.
+                    ' InTotal and to ItemInOutBal.
                     NGTIntake = Val(DtInOutEntryDetails.Rows(i).Item("ION_INTAKENGT").ToString)
                     If IsDBNull(DtInOutEntryDetails.Rows(i).Item("ITEM_OR")) = False Then
                         ' The item name is taken from the first row of the lookup, and if the
@@ -187,7 +187,7 @@ Partial Public Class NS_IntakeOutputEntry
                     Else
                         dr("NGTOutVal") = ""
                     End If
-                    NGTOutSubTot = DtInOutEntryDetails.Rows(i).Item("NGTOUT")
+                    NGTOutSubTot = If(IsDBNull(DtInOutEntryDetails.Rows(i).Item("NGTOUT")), 0, DtInOutEntryDetails.Rows(i).Item("NGTOUT"))
 
 
                     OthInSubTot += Convert.ToDouble(DtInOutEntryDetails.Rows(i).Item("VALUE_OTH"))
@@ -241,8 +241,8 @@ Partial Public Class NS_IntakeOutputEntry
                     ' The subtotals are declared inside the loop, so this balance covers this row
                     ' only. For example, oral 100 and parenteral 200 in, with urine 150 and
                     ' everything else 0 out, gives 150. With an NGT intake of 50 as well, InTotal
-                    ' is 350 and OutTotal is 150.
-                    ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                    ' is 350, OutTotal is 150 and the balance 200.
+                    ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal + NGTIntake) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
                     dr("ItemInOutBal") = ItemBalance
 
 

@@ -363,13 +363,14 @@ Partial Class NS_IntakeOutputEntry
             End With
             Return IODom.UpdateIntakeOutputEntry(ioobj)
         Catch ex As Exception
+            Dim gn As New GenFunction
             If Not IsNothing(ex.InnerException) Then
-                Dim gn As New GenFunction
                 If ex.InnerException.Message = "Validation" Then
                     gn.RunScript(Me, "ShowError('Warning','" & ex.Message & "');", True)
                     _res = "Validation"
                 End If
             End If
+            gn.AddToLogFile("Method : " & System.Reflection.MethodInfo.GetCurrentMethod().Name & " , Exception: " & ex.Message & " Exception Path : " & HttpContext.Current.Request.RawUrl, ex, "", "")
             Return False
         End Try
     End Function

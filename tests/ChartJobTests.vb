@@ -16,6 +16,13 @@ Public Class ChartJobTests
         Assert.Equal({"Normal Saline 0.9%", "Dextrose 5%"}, chart.RowValues("hdn_ParentInItem"))
         Assert.Equal("750", chart.Value("hddr_txtTotalInParentral"))
         Assert.Equal("750", chart.Value("hddr_txtTotalInOutBalance"))
+
+        Dim saved As New ChartSession("W2", "IP1003", "PT1003")
+        saved.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(Today.AddHours(8)), "txtIntakeNGTItem", "40", "txt_FooterOutUrineVal", "10"))
+        saved.PostBack("btSave", Nothing, "txt_PatWeight", "60")
+        Dim reopened As New ChartSession("W2", "IP1003", "PT1003")
+        Assert.Equal({"40"}, reopened.RowValues("hidInTotal"))
+        Assert.Equal({"30"}, reopened.RowValues("hdn_ItemInOutBal"))
     End Sub
 
     <Fact>
@@ -91,17 +98,18 @@ Public Class ChartJobTests
         Dim day As DateTime = Today.AddDays(-6)
         Dim chart As New ChartSession("W2", "IP1003", "PT1003")
         chart.LoadDay(day)
-        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(21)), "txt_FooterInParentialVal", "500", "txt_FooterInParentialItem", "RL", "txt_FooterOutUrineVal", "200"))
+        chart.AddRow(ChartSession.Row("txt_FooterTime", ChartSession.Time(day.AddHours(21)), "txt_FooterInParentialVal", "500", "txt_FooterInParentialItem", "RL", "txtIntakeNGTItem", "40", "txt_FooterOutUrineVal", "200"))
         chart.PostBack("btSave", Nothing, "txt_PatWeight", "61")
 
         Dim later As New ChartSession("W2", "IP1003", "PT1003")
-        Assert.Contains(ChartSession.Day(day) & " 61 500 200 0 300", later.History())
+        Assert.Contains(ChartSession.Day(day) & " 61 540 200 0 340", later.History())
         Dim rowIndex As Integer = later.History().FindIndex(Function(h) h.StartsWith(ChartSession.Day(day)))
         later.PostBack("", "ctl" & (rowIndex + 1).ToString("00") & "$DietHistoryimgEdit")
         Assert.Equal(ChartSession.Day(day) & "-" & ChartSession.Day(day.AddDays(1)), later.Value("hddr_txtDate"))
         Assert.Equal({"RL"}, later.RowValues("hdn_ParentInItem"))
-        Assert.Equal({"500"}, later.RowValues("hidInTotal"))
+        Assert.Equal({"540"}, later.RowValues("hidInTotal"))
         Assert.Equal({"200"}, later.RowValues("hidOutTotal"))
+        Assert.Equal({"340"}, later.RowValues("hdn_ItemInOutBal"))
         Assert.Equal("E", later.Value("hdnPageState"))
 
         later.PostBack("btnNew", Nothing)
