@@ -446,13 +446,14 @@ Partial Public Class NS_IntakeOutputEntry
                             ' entry detail.
                             drEntrytbl.Item("InfusionCheck") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITN_SLNO")
 
+                            Dim dblNGTIntake As Double = Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString)
                             ' Intake (oral, parenteral, other, bladder in, NGT) minus output (the
                             ' remaining amounts). For example, 200 + 100 + 0 + 0 + 0 − (0 + 50 +
                             ' 150 + 0 + 0 + 0) = 100.
-                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString) - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
+                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + dblNGTIntake - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
 
                             drEntrytbl.Item("ItemInOutBal") = dblItemBal
-                            drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString)
+                            drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + dblNGTIntake
                             drEntrytbl.Item("OutTotal") = dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout
                             drEntrytbl.Item("Remarks") = dtEntryDetailrepeat.Rows(captiontemp).Item("IOC_REMARKS")
                             tblEntyrepeat.Rows.Add(drEntrytbl)
