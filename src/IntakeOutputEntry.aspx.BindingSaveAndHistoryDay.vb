@@ -259,49 +259,49 @@ Partial Public Class NS_IntakeOutputEntry
 
                     ' These column names must match the names the repeater templates bind to.
                     ' DataRow lookup by name ignores case, so "slno" below finds "SlNo".
-                    Dim tblEntyrepeat As New DataTable
-                    tblEntyrepeat.Columns.Add("SlNo")
-                    tblEntyrepeat.Columns.Add("ItemSlno")
-                    tblEntyrepeat.Columns.Add("DbSerialNo")
-                    tblEntyrepeat.Columns.Add("ItemCancel")
-                    tblEntyrepeat.Columns.Add("ItemOrder")
-                    tblEntyrepeat.Columns.Add("InOutTime")
-                    tblEntyrepeat.Columns.Add("OralInItem")
-                    tblEntyrepeat.Columns.Add("IntakeNGT")
-                    tblEntyrepeat.Columns.Add("OralInItemCode")
-                    tblEntyrepeat.Columns.Add("OralInItemVal")
+                    Dim tblEntryRepeat As New DataTable
+                    tblEntryRepeat.Columns.Add("SlNo")
+                    tblEntryRepeat.Columns.Add("ItemSlno")
+                    tblEntryRepeat.Columns.Add("DbSerialNo")
+                    tblEntryRepeat.Columns.Add("ItemCancel")
+                    tblEntryRepeat.Columns.Add("ItemOrder")
+                    tblEntryRepeat.Columns.Add("InOutTime")
+                    tblEntryRepeat.Columns.Add("OralInItem")
+                    tblEntryRepeat.Columns.Add("IntakeNGT")
+                    tblEntryRepeat.Columns.Add("OralInItemCode")
+                    tblEntryRepeat.Columns.Add("OralInItemVal")
 
-                    tblEntyrepeat.Columns.Add("ParentInItem")
-                    tblEntyrepeat.Columns.Add("ParentInItemCode")
-                    tblEntyrepeat.Columns.Add("ParentInItemVal")
+                    tblEntryRepeat.Columns.Add("ParentInItem")
+                    tblEntryRepeat.Columns.Add("ParentInItemCode")
+                    tblEntryRepeat.Columns.Add("ParentInItemVal")
 
 
-                    tblEntyrepeat.Columns.Add("OtherInItem")
-                    tblEntyrepeat.Columns.Add("OtherInItemCode")
-                    tblEntyrepeat.Columns.Add("OtherInItemVal")
-                    tblEntyrepeat.Columns.Add("OtherOutVal")
-                    tblEntyrepeat.Columns.Add("DrainOutVal1")
-                    tblEntyrepeat.Columns.Add("DrainOutVal2")
-                    tblEntyrepeat.Columns.Add("DrainOutVal3")
-                    tblEntyrepeat.Columns.Add("DrainOutVal4")
-                    tblEntyrepeat.Columns.Add("UrineOutVal")
-                    tblEntyrepeat.Columns.Add("OtherOutItem")
-                    tblEntyrepeat.Columns.Add("OtherOutItemCode")
-                    tblEntyrepeat.Columns.Add("OtherOutItemVal")
-                    tblEntyrepeat.Columns.Add("ItemInOutBal")
-                    tblEntyrepeat.Columns.Add("NGTOutVal")
-                    tblEntyrepeat.Columns.Add("InfusionCheck")
-                    tblEntyrepeat.Columns.Add("Remarks")
-                    tblEntyrepeat.Columns.Add("InTotal")
-                    tblEntyrepeat.Columns.Add("OutTotal")
+                    tblEntryRepeat.Columns.Add("OtherInItem")
+                    tblEntryRepeat.Columns.Add("OtherInItemCode")
+                    tblEntryRepeat.Columns.Add("OtherInItemVal")
+                    tblEntryRepeat.Columns.Add("OtherOutVal")
+                    tblEntryRepeat.Columns.Add("DrainOutVal1")
+                    tblEntryRepeat.Columns.Add("DrainOutVal2")
+                    tblEntryRepeat.Columns.Add("DrainOutVal3")
+                    tblEntryRepeat.Columns.Add("DrainOutVal4")
+                    tblEntryRepeat.Columns.Add("UrineOutVal")
+                    tblEntryRepeat.Columns.Add("OtherOutItem")
+                    tblEntryRepeat.Columns.Add("OtherOutItemCode")
+                    tblEntryRepeat.Columns.Add("OtherOutItemVal")
+                    tblEntryRepeat.Columns.Add("ItemInOutBal")
+                    tblEntryRepeat.Columns.Add("NGTOutVal")
+                    tblEntryRepeat.Columns.Add("InfusionCheck")
+                    tblEntryRepeat.Columns.Add("Remarks")
+                    tblEntryRepeat.Columns.Add("InTotal")
+                    tblEntryRepeat.Columns.Add("OutTotal")
 
-                    tblEntyrepeat.Columns.Add("BladderInItem")
-                    tblEntyrepeat.Columns.Add("BladderInItemCode")
-                    tblEntyrepeat.Columns.Add("BladderInItemVal")
+                    tblEntryRepeat.Columns.Add("BladderInItem")
+                    tblEntryRepeat.Columns.Add("BladderInItemCode")
+                    tblEntryRepeat.Columns.Add("BladderInItemVal")
 
-                    tblEntyrepeat.Columns.Add("BladderOutItem")
-                    tblEntyrepeat.Columns.Add("BladderOutItemCode")
-                    tblEntyrepeat.Columns.Add("BladderOutItemVal")
+                    tblEntryRepeat.Columns.Add("BladderOutItem")
+                    tblEntryRepeat.Columns.Add("BladderOutItemCode")
+                    tblEntryRepeat.Columns.Add("BladderOutItemVal")
                     ' If the day has no summary row, nothing is rebound and the page keeps what it
                     ' last showed.
                     If Not dtInout Is Nothing AndAlso dtInout.Rows.Count > 0 Then
@@ -321,142 +321,142 @@ Partial Public Class NS_IntakeOutputEntry
                         End If
 
                         dtInfusion = objBLL.GetInfutionforIntake(objdto.INDATE, objdto.INDATE.AddDays(1), Request("IpNo"), objdto.SLNO)
-                        Dim dblInOralItem, dbltotforparent, dbltotforOther, dbltotInDrain As Double
-                        Dim dblDrainOutStat, dbltotOutStat, dblTotOtherOutStat, dblNGTOutTot As Double
-                        Dim dblbralditemin, dblbladditemout As Double
+                        Dim dblInOralItem, dbltotforparent, dbltotforOther, dbltotOutDrain As Double
+                        Dim dblUrineOut, dbltotOutStat, dblTotOtherOutStat, dblNGTOutTot As Double
+                        Dim dblBladderIn, dblBladderOut As Double
                         Dim dblItemBal As Double
 
                         Dim drEntrytbl As DataRow
-                        Dim captiontemp As Integer
+                        Dim entryIndex As Integer
                         ' Every accumulator is reset per row, so ItemInOutBal is the balance of
                         ' that single entry and not a running total.
-                        For captiontemp = 0 To dtEntryDetailrepeat.Rows.Count - 1
+                        For entryIndex = 0 To dtEntryDetailrepeat.Rows.Count - 1
                             dblInOralItem = 0
                             dbltotforparent = 0
                             dbltotforOther = 0
                             dbltotOutStat = 0
-                            dbltotInDrain = 0
-                            dblDrainOutStat = 0
+                            dbltotOutDrain = 0
+                            dblUrineOut = 0
                             dblTotOtherOutStat = 0
                             dblItemBal = 0
                             dblNGTOutTot = 0
-                            dblbralditemin = 0
-                            dblbladditemout = 0
+                            dblBladderIn = 0
+                            dblBladderOut = 0
 
-                            drEntrytbl = tblEntyrepeat.NewRow()
+                            drEntrytbl = tblEntryRepeat.NewRow()
 
                             ' SlNo and ItemSlno are positions after sorting, not database keys;
                             ' the key is carried in DbSerialNo.
-                            drEntrytbl.Item("slno") = captiontemp + 1
-                            drEntrytbl.Item("ItemSlno") = captiontemp + 1
-                            drEntrytbl.Item("DbSerialNo") = dtEntryDetailrepeat.Rows(captiontemp).Item("SLNO")
-                            drEntrytbl.Item("ItemCancel") = dtEntryDetailrepeat.Rows(captiontemp).Item("IN_CANCEL")
-                            drEntrytbl.Item("ItemOrder") = dtEntryDetailrepeat.Rows(captiontemp).Item("INSLNO")
-                            drEntrytbl.Item("InOutTime") = dtEntryDetailrepeat.Rows(captiontemp).Item("INTIME")
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OR")) Then
-                                drEntrytbl.Item("OralInItem") = objBLL.GetInOutItem("", "", "FIRSTIN", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OR").ToString, "").Rows(0).Item("ITEM")
-                                drEntrytbl.Item("OralInItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OR")
+                            drEntrytbl.Item("slno") = entryIndex + 1
+                            drEntrytbl.Item("ItemSlno") = entryIndex + 1
+                            drEntrytbl.Item("DbSerialNo") = dtEntryDetailrepeat.Rows(entryIndex).Item("SLNO")
+                            drEntrytbl.Item("ItemCancel") = dtEntryDetailrepeat.Rows(entryIndex).Item("IN_CANCEL")
+                            drEntrytbl.Item("ItemOrder") = dtEntryDetailrepeat.Rows(entryIndex).Item("INSLNO")
+                            drEntrytbl.Item("InOutTime") = dtEntryDetailrepeat.Rows(entryIndex).Item("INTIME")
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OR")) Then
+                                drEntrytbl.Item("OralInItem") = objBLL.GetInOutItem("", "", "FIRSTIN", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OR").ToString, "").Rows(0).Item("ITEM")
+                                drEntrytbl.Item("OralInItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OR")
                             Else
                                 drEntrytbl.Item("OralInItem") = ""
                                 drEntrytbl.Item("OralInItemCode") = ""
 
                             End If
-                            drEntrytbl.Item("IntakeNGT") = dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString
-                            drEntrytbl.Item("OralInItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_ORA")
-                            dblInOralItem = dblInOralItem + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_ORA"))
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_PAR")) Then
+                            drEntrytbl.Item("IntakeNGT") = dtEntryDetailrepeat.Rows(entryIndex).Item("ION_INTAKENGT").ToString
+                            drEntrytbl.Item("OralInItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_ORA")
+                            dblInOralItem = dblInOralItem + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_ORA"))
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_PAR")) Then
 
                                 Dim dttemp As New DataTable
-                                dttemp = objBLL.GetInOutItem("", "", "SECONDIN", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_PAR").ToString, "")
+                                dttemp = objBLL.GetInOutItem("", "", "SECONDIN", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_PAR").ToString, "")
                                 If dttemp.Rows.Count > 0 Then
                                     drEntrytbl.Item("ParentInItem") = dttemp.Rows(0).Item("ITEM")
                                 Else
                                     drEntrytbl.Item("ParentInItem") = ""
                                 End If
 
-                                drEntrytbl.Item("ParentInItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_PAR")
+                                drEntrytbl.Item("ParentInItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_PAR")
                             Else
                                 drEntrytbl.Item("ParentInItem") = ""
                                 drEntrytbl.Item("ParentInItemCode") = ""
                             End If
 
-                            drEntrytbl.Item("ParentInItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_PAR")
-                            dbltotforparent = dbltotforparent + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_PAR"))
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OTH")) Then
-                                drEntrytbl.Item("OtherInItem") = objBLL.GetInOutItem("", "", "THIRDIN", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OTH").ToString, "").Rows(0).Item("ITEM")
-                                drEntrytbl.Item("OtherInItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITEM_OTH")
+                            drEntrytbl.Item("ParentInItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_PAR")
+                            dbltotforparent = dbltotforparent + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_PAR"))
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OTH")) Then
+                                drEntrytbl.Item("OtherInItem") = objBLL.GetInOutItem("", "", "THIRDIN", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OTH").ToString, "").Rows(0).Item("ITEM")
+                                drEntrytbl.Item("OtherInItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_OTH")
                             Else
                                 drEntrytbl.Item("OtherInItem") = ""
                                 drEntrytbl.Item("OtherInItemCode") = ""
                             End If
-                            drEntrytbl.Item("OtherInItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_OTH")
-                            dbltotforOther = dbltotforOther + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("VALUE_OTH"))
-                            drEntrytbl.Item("OtherOutVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_NGT")
-                            dbltotOutStat = dbltotOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_NGT"))
-                            drEntrytbl.Item("DrainOutVal1") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN1")
-                            dbltotInDrain = dbltotInDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN1"))
-                            drEntrytbl.Item("DrainOutVal2") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN2")
-                            dbltotInDrain = dbltotInDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN2"))
-                            drEntrytbl.Item("DrainOutVal3") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN3")
-                            dbltotInDrain = dbltotInDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN3"))
-                            drEntrytbl.Item("DrainOutVal4") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN4")
-                            dbltotInDrain = dbltotInDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_DRAIN4"))
-                            drEntrytbl.Item("UrineOutVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_URINE")
-                            dblDrainOutStat = dblDrainOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_URINE"))
+                            drEntrytbl.Item("OtherInItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_OTH")
+                            dbltotforOther = dbltotforOther + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_OTH"))
+                            drEntrytbl.Item("OtherOutVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_NGT")
+                            dbltotOutStat = dbltotOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_NGT"))
+                            drEntrytbl.Item("DrainOutVal1") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN1")
+                            dbltotOutDrain = dbltotOutDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN1"))
+                            drEntrytbl.Item("DrainOutVal2") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN2")
+                            dbltotOutDrain = dbltotOutDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN2"))
+                            drEntrytbl.Item("DrainOutVal3") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN3")
+                            dbltotOutDrain = dbltotOutDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN3"))
+                            drEntrytbl.Item("DrainOutVal4") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN4")
+                            dbltotOutDrain = dbltotOutDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN4"))
+                            drEntrytbl.Item("UrineOutVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_URINE")
+                            dblUrineOut = dblUrineOut + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_URINE"))
 
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_OTHITEM")) Then
-                                drEntrytbl.Item("OtherOutItem") = objBLL.GetInOutItem("", "", "FOURTHOUT", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_OTHITEM").ToString, "").Rows(0).Item("ITEM")
-                                drEntrytbl.Item("OtherOutItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_OTHITEM")
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHITEM")) Then
+                                drEntrytbl.Item("OtherOutItem") = objBLL.GetInOutItem("", "", "FOURTHOUT", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHITEM").ToString, "").Rows(0).Item("ITEM")
+                                drEntrytbl.Item("OtherOutItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHITEM")
                             Else
                                 drEntrytbl.Item("OtherOutItem") = ""
                                 drEntrytbl.Item("OtherOutItemCode") = ""
                             End If
-                            drEntrytbl.Item("OtherOutItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_OTHVALUE")
-                            dblTotOtherOutStat = dblTotOtherOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_OTHVALUE"))
+                            drEntrytbl.Item("OtherOutItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHVALUE")
+                            dblTotOtherOutStat = dblTotOtherOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHVALUE"))
 
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")) Then
-                                drEntrytbl.Item("NGTOutVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")) Then
+                                drEntrytbl.Item("NGTOutVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")
                             Else
                                 drEntrytbl.Item("NGTOutVal") = ""
                             End If
 
-                            dblNGTOutTot = CDbl(If(IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")), 0, dtEntryDetailrepeat.Rows(captiontemp).Item("NGTOUT")))
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM")) Then
-                                drEntrytbl.Item("BladderInItem") = objBLL.GetInOutItem("", "", "FIRSTIN", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM").ToString, "").Rows(0).Item("ITEM")
-                                drEntrytbl.Item("BladderInItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDERINITEM")
+                            dblNGTOutTot = CDbl(If(IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")), 0, dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")))
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDERINITEM")) Then
+                                drEntrytbl.Item("BladderInItem") = objBLL.GetInOutItem("", "", "FIRSTIN", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDERINITEM").ToString, "").Rows(0).Item("ITEM")
+                                drEntrytbl.Item("BladderInItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDERINITEM")
                             Else
                                 drEntrytbl.Item("BladderInItem") = ""
                                 drEntrytbl.Item("BladderInItemCode") = ""
                             End If
-                            drEntrytbl.Item("BladderInItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("IN_BLADDERVALUE")
-                            dblbralditemin = dblbralditemin + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("IN_BLADDERVALUE"))
+                            drEntrytbl.Item("BladderInItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("IN_BLADDERVALUE")
+                            dblBladderIn = dblBladderIn + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("IN_BLADDERVALUE"))
 
-                            If Not IsDBNull(dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDEROUTITEM")) Then
-                                drEntrytbl.Item("BladderOutItem") = objBLL.GetInOutItem("", "", "FIRSTOUT", "1", dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDEROUTITEM").ToString, "").Rows(0).Item("ITEM")
-                                drEntrytbl.Item("BladderOutItemCode") = dtEntryDetailrepeat.Rows(captiontemp).Item("BLADDEROUTITEM")
+                            If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDEROUTITEM")) Then
+                                drEntrytbl.Item("BladderOutItem") = objBLL.GetInOutItem("", "", "FIRSTOUT", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDEROUTITEM").ToString, "").Rows(0).Item("ITEM")
+                                drEntrytbl.Item("BladderOutItemCode") = dtEntryDetailrepeat.Rows(entryIndex).Item("BLADDEROUTITEM")
                             Else
                                 drEntrytbl.Item("BladderOutItem") = ""
                                 drEntrytbl.Item("BladderOutItemCode") = ""
                             End If
-                            drEntrytbl.Item("BladderOutItemVal") = dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_BLADDERVALUE")
-                            dblbladditemout = dblbladditemout + Convert.ToDouble(dtEntryDetailrepeat.Rows(captiontemp).Item("OUT_BLADDERVALUE"))
+                            drEntrytbl.Item("BladderOutItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_BLADDERVALUE")
+                            dblBladderOut = dblBladderOut + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_BLADDERVALUE"))
 
 
                             ' For entry rows, InfusionCheck carries the ITN_SLNO value from the
                             ' entry detail.
-                            drEntrytbl.Item("InfusionCheck") = dtEntryDetailrepeat.Rows(captiontemp).Item("ITN_SLNO")
+                            drEntrytbl.Item("InfusionCheck") = dtEntryDetailrepeat.Rows(entryIndex).Item("ITN_SLNO")
 
-                            Dim dblNGTIntake As Double = Val(dtEntryDetailrepeat.Rows(captiontemp).Item("ION_INTAKENGT").ToString)
+                            Dim dblNGTIntake As Double = Val(dtEntryDetailrepeat.Rows(entryIndex).Item("ION_INTAKENGT").ToString)
                             ' Intake (oral, parenteral, other, bladder in, NGT) minus output (the
                             ' remaining amounts). For example, 200 + 100 + 0 + 0 + 0 − (0 + 50 +
                             ' 150 + 0 + 0 + 0) = 100.
-                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + dblNGTIntake - (dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout)
+                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblBladderIn + dblNGTIntake - (dbltotOutStat + dbltotOutDrain + dblUrineOut + dblTotOtherOutStat + dblNGTOutTot + dblBladderOut)
 
                             drEntrytbl.Item("ItemInOutBal") = dblItemBal
-                            drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblbralditemin + dblNGTIntake
-                            drEntrytbl.Item("OutTotal") = dbltotOutStat + dbltotInDrain + dblDrainOutStat + dblTotOtherOutStat + dblNGTOutTot + dblbladditemout
-                            drEntrytbl.Item("Remarks") = dtEntryDetailrepeat.Rows(captiontemp).Item("IOC_REMARKS")
-                            tblEntyrepeat.Rows.Add(drEntrytbl)
+                            drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblBladderIn + dblNGTIntake
+                            drEntrytbl.Item("OutTotal") = dbltotOutStat + dbltotOutDrain + dblUrineOut + dblTotOtherOutStat + dblNGTOutTot + dblBladderOut
+                            drEntrytbl.Item("Remarks") = dtEntryDetailrepeat.Rows(entryIndex).Item("IOC_REMARKS")
+                            tblEntryRepeat.Rows.Add(drEntrytbl)
                         Next
                         ' Infusion rows are appended after all entry rows, so they are not merged
                         ' into the time order. SlNo continues from the entry count, while ItemSlno
@@ -464,24 +464,24 @@ Partial Public Class NS_IntakeOutputEntry
                         If dtInfusion.Rows.Count > 0 Then
                             For itemSlCount = 0 To dtInfusion.Rows.Count - 1
                                 Dim parentVal, OralItemVal As Double
-                                Dim othBal, othVal, ngtOut, drainOutVal, otherOut, blbalance, blVal As Double
-                                Dim intotal, IntakeVal As Double
+                                Dim othOut, othItemOut, ngtOut, drainOutVal, othIn, urineOut, bladderOut As Double
+                                Dim itemBal, bladderIn As Double
 
                                 OralItemVal = 0
                                 parentVal = 0
-                                otherOut = 0
-                                othBal = 0
+                                othIn = 0
+                                othOut = 0
                                 drainOutVal = 0
-                                blbalance = 0
-                                othVal = 0
-                                intotal = 0
+                                urineOut = 0
+                                othItemOut = 0
+                                itemBal = 0
                                 ngtOut = 0
-                                IntakeVal = 0
-                                blVal = 0
+                                bladderIn = 0
+                                bladderOut = 0
                                 ' DbSerialNo, ItemOrder, ItemCancel, IntakeNGT and Remarks are
                                 ' never set on infusion rows.
-                                drEntrytbl = tblEntyrepeat.NewRow()
-                                drEntrytbl.Item("slno") = tblEntyrepeat.Rows.Count + 1
+                                drEntrytbl = tblEntryRepeat.NewRow()
+                                drEntrytbl.Item("slno") = tblEntryRepeat.Rows.Count + 1
 
                                 drEntrytbl.Item("ItemSlno") = itemSlCount + 1
                                 drEntrytbl.Item("InOutTime") = dtInfusion.Rows(itemSlCount).Item("ITD_STARTTIME")
@@ -506,9 +506,9 @@ Partial Public Class NS_IntakeOutputEntry
                                 drEntrytbl.Item("OtherInItemVal") = 0
                                 drEntrytbl.Item("NGTOutVal") = 0
                                 ngtOut = 0
-                                otherOut = 0
+                                othIn = 0
                                 drEntrytbl.Item("OtherOutVal") = 0
-                                othBal += 0
+                                othOut += 0
                                 drEntrytbl.Item("DrainOutVal1") = 0
 
                                 drainOutVal += 0
@@ -519,50 +519,50 @@ Partial Public Class NS_IntakeOutputEntry
                                 drEntrytbl.Item("DrainOutVal4") = 0
                                 drainOutVal += 0
                                 drEntrytbl.Item("UrineOutVal") = 0
-                                blbalance = 0
+                                urineOut = 0
                                 drEntrytbl.Item("BladderInItem") = ""
                                 drEntrytbl.Item("BladderInItemCode") = ""
                                 drEntrytbl.Item("BladderInItemVal") = 0
-                                IntakeVal += 0
+                                bladderIn += 0
 
                                 drEntrytbl.Item("BladderOutItem") = ""
                                 drEntrytbl.Item("BladderOutItemCode") = ""
                                 drEntrytbl.Item("BladderOutItemVal") = 0
-                                blVal += 0
+                                bladderOut += 0
 
                                 drEntrytbl.Item("OtherOutItem") = ""
                                 drEntrytbl.Item("OtherOutItemCode") = ""
 
                                 drEntrytbl.Item("OtherOutItemVal") = 0
-                                othVal += 0
+                                othItemOut += 0
                                 ' Every term except parentVal is zero here, so the row balance
                                 ' equals ITN_QTY; an infusion of 500 gives a balance of 500.
-                                intotal = OralItemVal + parentVal + otherOut + IntakeVal - (othBal + drainOutVal + blbalance + othVal + ngtOut + blVal)
-                                drEntrytbl.Item("ItemInOutBal") = intotal
-                                drEntrytbl.Item("InTotal") = OralItemVal + parentVal + otherOut + IntakeVal
-                                drEntrytbl.Item("OutTotal") = othBal + drainOutVal + blbalance + othVal + ngtOut + blVal
+                                itemBal = OralItemVal + parentVal + othIn + bladderIn - (othOut + drainOutVal + urineOut + othItemOut + ngtOut + bladderOut)
+                                drEntrytbl.Item("ItemInOutBal") = itemBal
+                                drEntrytbl.Item("InTotal") = OralItemVal + parentVal + othIn + bladderIn
+                                drEntrytbl.Item("OutTotal") = othOut + drainOutVal + urineOut + othItemOut + ngtOut + bladderOut
                                 drEntrytbl.Item("InfusionCheck") = dtInfusion.Rows(itemSlCount).Item("ITN_SLNO")
 
-                                tblEntyrepeat.Rows.Add(drEntrytbl)
+                                tblEntryRepeat.Rows.Add(drEntrytbl)
 
 
                             Next
                         End If
                         ' Both repeaters get the same table. Their header items only exist after
                         ' DataBind, and the header text boxes below are found through those items.
-                        rptr_InOutEntry.DataSource = tblEntyrepeat
+                        rptr_InOutEntry.DataSource = tblEntryRepeat
                         rptr_InOutEntry.DataBind()
 
-                        RptHead.DataSource = tblEntyrepeat
+                        RptHead.DataSource = tblEntryRepeat
                         RptHead.DataBind()
 
                         CalculateRepeaterBalance()
                         ' These strings are parsed in the current culture, so CStr of the date
                         ' must read back the same way. The infusion window is 06:00:00 AM on the
                         ' chosen day up to 05:59:00 AM on the next.
-                        Dim tdate As DateTime = CStr(objdto.INDATE) & " 06:00:00 " & "AM"
-                        Dim tdate2 As DateTime = CStr(objdto.INDATE.AddDays(1)) & " 05:59:00 " & "AM"
-                        dblInTranflow = objBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString().Trim(), tdate, tdate2, False)
+                        Dim dtBeginDateTime As DateTime = CStr(objdto.INDATE) & " 06:00:00 " & "AM"
+                        Dim dtEndDateTime As DateTime = CStr(objdto.INDATE.AddDays(1)) & " 05:59:00 " & "AM"
+                        dblInTranflow = objBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString().Trim(), dtBeginDateTime, dtEndDateTime, False)
                         With rptr_InOutEntry.Controls(0).Controls(0)
                             CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                             If Not dtInout Is Nothing AndAlso dtInout.Rows.Count <> 0 Then

@@ -23,7 +23,7 @@ Partial Public Class NS_IntakeOutputEntry
             oObjDto.IPNO = Request.QueryString("IpNo").ToString
             Dim infusiontransQty As Double = 0
 
-            Dim sDate As DateTime
+            Dim dCurDate As DateTime
             ' The current time and both shift bounds are written with the invariant culture and
             ' read back with the same 12-hour pattern, so seconds are dropped and "tt" decides AM
             ' or PM.
@@ -38,12 +38,12 @@ Partial Public Class NS_IntakeOutputEntry
             Dim dMinDate As DateTime
             oGenFn.ConvertToDate(sMaxdate, dMaxDate, "dd/MM/yyyy hh:mm tt")
             oGenFn.ConvertToDate(sMindate, dMinDate, "dd/MM/yyyy hh:mm tt")
-            oGenFn.ConvertToDate(sCurdate, sDate, "dd/MM/yyyy hh:mm tt")
+            oGenFn.ConvertToDate(sCurdate, dCurDate, "dd/MM/yyyy hh:mm tt")
 
             ' Now is always earlier than tomorrow's 6 AM, so this test depends on the clock alone.
             ' From 6 AM onward the shift runs today to tomorrow, and before 6 AM it runs yesterday
             ' to today. At 03:00 on 10/05 the shift is 09/05 06:00 to 10/05 06:00.
-            If dMinDate <= sDate And dMaxDate > sDate Then
+            If dMinDate <= dCurDate And dMaxDate > dCurDate Then
                 oObjDto.INDATE = DateTime.Now.Date
                 ' These hidden bounds are month-first, unlike the day-first strings used elsewhere
                 ' on the page, so whatever reads them must parse MM/dd/yyyy.
@@ -130,10 +130,10 @@ Partial Public Class NS_IntakeOutputEntry
                     Dim OtherOutItemSubTot As Double = 0
                     Dim ItemBalance As Double = 0
                     Dim NGTOutSubTot As Double = 0
-                    Dim ItemInOutTot As Double = 0
+                    Dim ItemInTotal As Double = 0
                     Dim ItemOutTotal As Double = 0
-                    Dim intakeTotal As Double = 0
-                    Dim outTotal As Double = 0
+                    Dim BladderInSubTot As Double = 0
+                    Dim BladderOutSubTot As Double = 0
 
                     Dim NGTIntake As Double = 0
 
@@ -226,7 +226,7 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("BladderInItemCode") = ""
                     End If
                     dr("BladderInItemVal") = DtInOutEntryDetails.Rows(i).Item("IN_BLADDERVALUE")
-                    intakeTotal += Convert.ToDouble(DtInOutEntryDetails.Rows(i).Item("IN_BLADDERVALUE"))
+                    BladderInSubTot += Convert.ToDouble(DtInOutEntryDetails.Rows(i).Item("IN_BLADDERVALUE"))
 
                     If IsDBNull(DtInOutEntryDetails.Rows(i).Item("BLADDEROUTITEM")) = False Then
                         dr("BladderOutItem") = oObjBll.GetInOutItem("", "", "FIRSTOUT", "1", DtInOutEntryDetails.Rows(i).Item("BLADDEROUTITEM").ToString, "").Rows.Item(0).Item("ITEM")
@@ -236,13 +236,13 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("BladderOutItemCode") = ""
                     End If
                     dr("BladderOutItemVal") = DtInOutEntryDetails.Rows(i).Item("OUT_BLADDERVALUE")
-                    outTotal += Convert.ToDouble(DtInOutEntryDetails.Rows(i).Item("OUT_BLADDERVALUE"))
+                    BladderOutSubTot += Convert.ToDouble(DtInOutEntryDetails.Rows(i).Item("OUT_BLADDERVALUE"))
 
                     ' The subtotals are declared inside the loop, so this balance covers this row
                     ' only. For example, oral 100 and parenteral 200 in, with urine 150 and
                     ' everything else 0 out, gives 150. With an NGT intake of 50 as well, InTotal
                     ' is 350, OutTotal is 150 and the balance 200.
-                    ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal + NGTIntake) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                    ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot + NGTIntake) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                     dr("ItemInOutBal") = ItemBalance
 
 
@@ -250,10 +250,10 @@ Partial Public Class NS_IntakeOutputEntry
                     dr("InfusionCheck") = DtInOutEntryDetails.Rows(i).Item("ITN_SLNO")
                     dr("Remarks") = DtInOutEntryDetails.Rows(i).Item("IOC_REMARKS")
 
-                    'start of ItemInOutTot item total intake and output
-                    ItemInOutTot = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal + NGTIntake)
-                    ItemOutTotal = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
-                    dr("InTotal") = ItemInOutTot
+                    'start of item total intake and output
+                    ItemInTotal = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot + NGTIntake)
+                    ItemOutTotal = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
+                    dr("InTotal") = ItemInTotal
                     dr("OutTotal") = ItemOutTotal
                     dt.Rows.Add(dr)
                 Next
@@ -270,8 +270,8 @@ Partial Public Class NS_IntakeOutputEntry
                         Dim OtherOutItemSubTot As Double = 0
                         Dim ItemBalance As Double = 0
                         Dim NGTOutSubTot As Double = 0
-                        Dim intakeTotal As Double = 0
-                        Dim outTotal As Double = 0
+                        Dim BladderInSubTot As Double = 0
+                        Dim BladderOutSubTot As Double = 0
                         Dim itemInTot As Double = 0
                         Dim itemOutTot As Double = 0
 
@@ -329,19 +329,19 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("BladderInItem") = ""
                         dr("BladderInItemCode") = ""
                         dr("BladderInItemVal") = 0
-                        intakeTotal += 0
+                        BladderInSubTot += 0
 
                         dr("BladderOutItem") = ""
                         dr("BladderOutItemCode") = ""
                         dr("BladderOutItemVal") = 0
-                        outTotal += 0
+                        BladderOutSubTot += 0
 
-                        ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                        ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("ItemInOutBal") = ItemBalance
                         dr("InfusionCheck") = oInfusionTransDt.Rows(i).Item("ITN_SLNO")
 
-                        itemInTot = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal)
-                        itemOutTot = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                        itemInTot = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot)
+                        itemOutTot = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("InTotal") = itemInTot
                         dr("OutTotal") = itemOutTot
                         dt.Rows.Add(dr)
@@ -376,8 +376,8 @@ Partial Public Class NS_IntakeOutputEntry
                         Dim OtherOutItemSubTot As Double = 0
                         Dim ItemBalance As Double = 0
                         Dim NGTOutSubTot As Double = 0
-                        Dim intakeTotal As Double = 0
-                        Dim outTotal As Double = 0
+                        Dim BladderInSubTot As Double = 0
+                        Dim BladderOutSubTot As Double = 0
                         Dim itemInTot As Double = 0
                         Dim itemOutTot As Double = 0
 
@@ -430,19 +430,19 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("BladderInItem") = ""
                         dr("BladderInItemCode") = ""
                         dr("BladderInItemVal") = 0
-                        intakeTotal += 0
+                        BladderInSubTot += 0
 
                         dr("BladderOutItem") = ""
                         dr("BladderOutItemCode") = ""
                         dr("BladderOutItemVal") = 0
-                        outTotal += 0
+                        BladderOutSubTot += 0
 
-                        ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                        ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("ItemInOutBal") = ItemBalance
                         dr("InfusionCheck") = oInfusionTransDt.Rows(i).Item("ITN_SLNO")
 
-                        itemInTot = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + intakeTotal)
-                        itemOutTot = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + outTotal)
+                        itemInTot = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot)
+                        itemOutTot = (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("InTotal") = itemInTot
                         dr("OutTotal") = itemOutTot
                         dt.Rows.Add(dr)
@@ -456,35 +456,33 @@ Partial Public Class NS_IntakeOutputEntry
                 'FOR CALCULATING THE ITEM BALANCE
                 CalculateRepeaterBalance()
                 'end FOR CALCULATING THE ITEM BALANCE
-                Dim sCbdate As DateTime
-                Dim sCedate As DateTime
+                Dim dShiftEnd As DateTime
+                Dim dShiftStart As DateTime
 
 
 
 
-                Dim CbminDate As String
-                Dim CbmaxDate As String
-                ' CbmaxDate holds the shift start and CbminDate the shift end, so sCedate is the
-                ' earlier time and sCbdate the later. They are passed in that order below. This
-                ' pattern carries seconds, unlike the one used above.
-                If dMinDate <= sDate And dMaxDate > sDate Then
-                    CbmaxDate = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
-                    oGenFn.ConvertToDate(CbmaxDate, sCedate, "dd/MM/yyyy hh:mm:ss tt")
+                Dim sShiftEnd As String
+                Dim sShiftStart As String
+                ' This pattern carries seconds, unlike the one used above.
+                If dMinDate <= dCurDate And dMaxDate > dCurDate Then
+                    sShiftStart = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
+                    oGenFn.ConvertToDate(sShiftStart, dShiftStart, "dd/MM/yyyy hh:mm:ss tt")
 
-                    CbminDate = DateTime.Now.AddDays(1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
-                    oGenFn.ConvertToDate(CbminDate, sCbdate, "dd/MM/yyyy hh:mm:ss tt")
+                    sShiftEnd = DateTime.Now.AddDays(1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
+                    oGenFn.ConvertToDate(sShiftEnd, dShiftEnd, "dd/MM/yyyy hh:mm:ss tt")
                 Else
-                    CbmaxDate = DateTime.Now.AddDays(-1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
-                    oGenFn.ConvertToDate(CbmaxDate, sCedate, "dd/MM/yyyy hh:mm:ss tt")
+                    sShiftStart = DateTime.Now.AddDays(-1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
+                    oGenFn.ConvertToDate(sShiftStart, dShiftStart, "dd/MM/yyyy hh:mm:ss tt")
 
-                    CbminDate = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
-                    oGenFn.ConvertToDate(CbminDate, sCbdate, "dd/MM/yyyy hh:mm:ss tt")
+                    sShiftEnd = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + " 06:00:00 AM"
+                    oGenFn.ConvertToDate(sShiftEnd, dShiftEnd, "dd/MM/yyyy hh:mm:ss tt")
                 End If
 
 
                 ' Only this branch sets infusiontransQty, and when a summary record exists it
                 ' stays 0.
-                infusiontransQty = oObjBll.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, sCedate, sCbdate, False)
+                infusiontransQty = oObjBll.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, dShiftStart, dShiftEnd, False)
 
                 ' Preview stays off until a summary record exists.
                 btnPreview.Disabled = True
@@ -495,7 +493,7 @@ Partial Public Class NS_IntakeOutputEntry
             ' that child's naming container, which is the header item.
             Dim rptDateControl As System.Web.UI.Control = rptr_InOutEntry.Controls.Item(0).Controls.Item(0)
             Dim txtbDate As HtmlControls.HtmlInputText
-            If dMinDate <= sDate And dMaxDate > sDate Then
+            If dMinDate <= dCurDate And dMaxDate > dCurDate Then
                 txtbDate = rptDateControl.FindControl("hddr_txtDate")
                 txtbDate.Value = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + "-" + DateTime.Now.AddDays(1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             Else
@@ -510,7 +508,7 @@ Partial Public Class NS_IntakeOutputEntry
             rptDateControl = Nothing
 
             Dim RptHDateControl As System.Web.UI.Control = RptHead.Controls.Item(0).Controls.Item(0)
-            If dMinDate <= sDate And dMaxDate > sDate Then
+            If dMinDate <= dCurDate And dMaxDate > dCurDate Then
                 txtbDate = RptHDateControl.FindControl("hddr_txtDate")
                 txtbDate.Value = DateTime.Now.Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) + "-" + DateTime.Now.AddDays(1).Date.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture)
             Else

@@ -536,50 +536,50 @@ Partial Class NS_IntakeOutputEntry
 
             ' Empties the footer form without rebinding the list.
             Case "ClearTxt"
-                Dim XYZ As Control
-                XYZ = rptr_InOutEntry.Controls(rptr_InOutEntry.Controls.Count - 1).Controls(0)
+                Dim ctlFooter As Control
+                ctlFooter = rptr_InOutEntry.Controls(rptr_InOutEntry.Controls.Count - 1).Controls(0)
 
                 ' A blank hidFootItemSlno puts the footer back in append mode for the next AddRow.
                 ' ItemCancel returns to "N", the counterpart of the "C" set by DeleteRow.
-                DirectCast(XYZ.FindControl("hidFootItemSlno"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("hidFooterDbSerialNo"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("hidFooterItemCancel"), HtmlInputHidden).Value = "N"
-                DirectCast(XYZ.FindControl("HidFooterItemOrder"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterTime"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterInOralItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterInOralItemCode"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("hidFootItemSlno"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("hidFooterDbSerialNo"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("hidFooterItemCancel"), HtmlInputHidden).Value = "N"
+                DirectCast(ctlFooter.FindControl("HidFooterItemOrder"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterTime"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInOralItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterInOralItemCode"), HtmlInputHidden).Value = ""
                 ' Amount boxes reset to "0", so an untouched box passes the zero-or-item rule in
                 ' AddRow.
-                DirectCast(XYZ.FindControl("txt_FooterInOralVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterInParentialItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterInParentialItemCode"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterInParentialVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterInOtherItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterInOtherItemCode"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterInOtherVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutOtherVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutDrainVal1"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutDrainVal2"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutDrainVal3"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutDrainVal4"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutUrineVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterOutItemOtherItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterOutItemOtherItemCode"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterOutItemOtherVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterInOutBal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_footerNGTOutVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterRemarks"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInOralVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterInParentialItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterInParentialItemCode"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInParentialVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterInOtherItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterInOtherItemCode"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInOtherVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutOtherVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutDrainVal1"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutDrainVal2"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutDrainVal3"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutDrainVal4"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutUrineVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterOutItemOtherItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterOutItemOtherItemCode"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterOutItemOtherVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterInOutBal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_footerNGTOutVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterRemarks"), HtmlInputText).Value = ""
                 ' The two totals are reset to blank rather than "0".
-                DirectCast(XYZ.FindControl("txt_FooterInTakeTotal"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterOutTakeTotal"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterInBladderItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterInBladder"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterInBladderVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txt_FooterBladderOutItem"), HtmlInputText).Value = ""
-                DirectCast(XYZ.FindControl("hdn_FooterBladderOutItemCode"), HtmlInputHidden).Value = ""
-                DirectCast(XYZ.FindControl("txt_FooterBladderOutVal"), HtmlInputText).Value = "0"
-                DirectCast(XYZ.FindControl("txtIntakeNGTItem"), HtmlInputText).Value = ""
-                XYZ = Nothing
+                DirectCast(ctlFooter.FindControl("txt_FooterInTakeTotal"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterOutTakeTotal"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInBladderItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterInBladder"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterInBladderVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txt_FooterBladderOutItem"), HtmlInputText).Value = ""
+                DirectCast(ctlFooter.FindControl("hdn_FooterBladderOutItemCode"), HtmlInputHidden).Value = ""
+                DirectCast(ctlFooter.FindControl("txt_FooterBladderOutVal"), HtmlInputText).Value = "0"
+                DirectCast(ctlFooter.FindControl("txtIntakeNGTItem"), HtmlInputText).Value = ""
+                ctlFooter = Nothing
         End Select
         ' These client calls run after every command that does not exit early, including EditRow,
         ' DeleteRow and ClearTxt, which register no scripts of their own.

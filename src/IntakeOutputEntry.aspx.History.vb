@@ -15,11 +15,11 @@ Partial Public Class NS_IntakeOutputEntry
 
         Dim dtmCurrentDate, dtmFromDate, dtmToDate As DateTime
         Dim strCurrentDate As String
-        Dim decTotal As Double
+        Dim dblInfusionTotal As Double
 
         Try
             objIOCommon.IPNO = Request.QueryString("IpNo").ToString.Trim
-            decTotal = 0
+            dblInfusionTotal = 0
             dtResult = New DataTable
             dtResultData = New DataTable
 
@@ -29,15 +29,15 @@ Partial Public Class NS_IntakeOutputEntry
             Dim nextDtmDate As String = Date.Now.AddDays(1).ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & " 06:00 AM"
             Dim currDtm As String = Date.Now.ToString("dd/MM/yyyy", Globalization.CultureInfo.InvariantCulture) & " 06:00 AM"
 
-            objGenFunction.ConvertToDate(nextDtmDate, dtmFromDate, "dd/MM/yyyy hh:mm tt")
-            objGenFunction.ConvertToDate(currDtm, dtmToDate, "dd/MM/yyyy hh:mm tt")
+            objGenFunction.ConvertToDate(nextDtmDate, dtmToDate, "dd/MM/yyyy hh:mm tt")
+            objGenFunction.ConvertToDate(currDtm, dtmFromDate, "dd/MM/yyyy hh:mm tt")
             objGenFunction.ConvertToDate(strCurrentDate, dtmCurrentDate, "dd/MM/yyyy hh:mm tt")
 
             ' The clinical day runs from 6 AM to 6 AM. From today's 6 AM up to tomorrow's 6 AM,
             ' the history starts yesterday. Before 6 AM, it starts two days back. For example, at
             ' 03:00 on the 10th it starts on the 8th, and at 09:00 on the 10th it starts on the
             ' 9th.
-            If ((dtmToDate <= dtmCurrentDate) And (dtmCurrentDate < dtmFromDate)) Then
+            If ((dtmFromDate <= dtmCurrentDate) And (dtmCurrentDate < dtmToDate)) Then
                 Dim strDateQuery As String = Date.Now.AddDays(-1).Date.ToString("dd/MM/yyyy")
                 objGenFunction.ConvertToDate(strDateQuery, objIOCommon.INDATE, "dd/MM/yyyy")
             Else
@@ -60,7 +60,7 @@ Partial Public Class NS_IntakeOutputEntry
 
                     ' This is reset for each row so one day's infusion never carries into the next
                     ' row.
-                    decTotal = 0
+                    dblInfusionTotal = 0
                     If Not (IsDBNull(dr("INDATE"))) Then
                         Dim dtmInDate As DateTime
 
@@ -70,15 +70,15 @@ Partial Public Class NS_IntakeOutputEntry
                         ' The window runs from 06:00 on INDATE to 05:59 the next day.
                         nextDtmDate = dtmInDate.AddDays(1).ToString("dd/MM/yyyy") & " 05:59:00 AM"
 
-                        objGenFunction.ConvertToDate(currDtm, dtmToDate, "dd/MM/yyyy hh:mm:ss tt")
-                        objGenFunction.ConvertToDate(nextDtmDate, dtmFromDate, "dd/MM/yyyy hh:mm:ss tt")
+                        objGenFunction.ConvertToDate(currDtm, dtmFromDate, "dd/MM/yyyy hh:mm:ss tt")
+                        objGenFunction.ConvertToDate(nextDtmDate, dtmToDate, "dd/MM/yyyy hh:mm:ss tt")
 
-                        decTotal = objIoBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, _
-                                                                                dtmToDate, dtmFromDate, False)
-                        dr("INFTRANSQTY") = decTotal
+                        dblInfusionTotal = objIoBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, _
+                                                                                dtmFromDate, dtmToDate, False)
+                        dr("INFTRANSQTY") = dblInfusionTotal
                         ' For example, intake 1500 minus output 900 plus infused 200 gives a
                         ' balance of 800.
-                        dr("TOTALBALANCE") = (dr("INTAKE_SUM") - dr("OUTPUT_SUM")) + decTotal
+                        dr("TOTALBALANCE") = (dr("INTAKE_SUM") - dr("OUTPUT_SUM")) + dblInfusionTotal
 
                     Else
                         dr("INFTRANSQTY") = 0

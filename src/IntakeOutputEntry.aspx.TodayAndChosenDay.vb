@@ -63,7 +63,7 @@ Partial Public Class NS_IntakeOutputEntry
             Dim TotInTake As Double
             Dim TotBlad As Double
             Dim TotOut As Double
-            Dim TotReg As Double
+            Dim TotBladOut As Double
             Dim TotIn As Double
             Dim TotNGTOut As Double
             Dim TotDrain As Double
@@ -160,7 +160,7 @@ Partial Public Class NS_IntakeOutputEntry
                     TotIn = 0
                     TotPar = 0
                     TotOth = 0
-                    TotReg = 0
+                    TotBladOut = 0
                     TotBlad = 0
                     TotOut = 0
                     TotDrain = 0
@@ -239,7 +239,7 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("BladderOutItemCode") = ""
                     End If
                     drEntry("BladderOutItemVal") = dtCurEntry.Rows(i)("OUT_BLADDERVALUE")
-                    TotReg = TotReg + Convert.ToDouble(dtCurEntry.Rows(i)("OUT_BLADDERVALUE"))
+                    TotBladOut = TotBladOut + Convert.ToDouble(dtCurEntry.Rows(i)("OUT_BLADDERVALUE"))
 
                     drEntry("OtherOutVal") = dtCurEntry.Rows(i)("OUT_NGT")
                     ' OUT_NGT is shown in the OtherOutVal column but counted as output through
@@ -279,14 +279,14 @@ Partial Public Class NS_IntakeOutputEntry
                     ' the loop. For example, oral 200, parenteral 500, other 0, bladder in 100 and
                     ' NGT intake 50 give 850 in. OUT_NGT 100, drains 50, urine 300, other out 0,
                     ' NGTOUT 0 and bladder out 100 give 550 out, so the balance is 300.
-                    TotalBal = (TotOral + TotPar + TotOth + TotBlad + NGTIntake) - (TotOut + TotDrain + TotUrine + TotOutOth + TotNGTOut + TotReg)
+                    TotalBal = (TotOral + TotPar + TotOth + TotBlad + NGTIntake) - (TotOut + TotDrain + TotUrine + TotOutOth + TotNGTOut + TotBladOut)
                     drEntry("ItemInOutBal") = TotalBal
                     ' ITN_SLNO ties a saved row to the infusion it came from.
                     drEntry("InfusionCheck") = dtCurEntry.Rows(i)("ITN_SLNO")
                     drEntry("Remarks") = dtCurEntry.Rows(i)("IOC_REMARKS")
 
                     TotalIn = (TotOral + TotPar + TotOth + TotBlad + NGTIntake)
-                    TotalOut = (TotOut + TotDrain + TotUrine + TotOutOth + TotNGTOut + TotReg)
+                    TotalOut = (TotOut + TotDrain + TotUrine + TotOutOth + TotNGTOut + TotBladOut)
 
                     drEntry("InTotal") = TotalIn
                     drEntry("OutTotal") = TotalOut
@@ -296,7 +296,7 @@ Partial Public Class NS_IntakeOutputEntry
 
                 'Infusion intake to be added
                 If dtInfusion.Rows.Count > 0 Then
-                    Dim NOTOT As Double
+                    Dim InfNGTOut As Double
                     Dim Qty As Double
                     'loop for all infusions
                     For i As Integer = 0 To dtInfusion.Rows.Count - 1
@@ -306,7 +306,7 @@ Partial Public Class NS_IntakeOutputEntry
                         TotIn = 0
                         TotPar = 0
                         TotOth = 0
-                        TotReg = 0
+                        TotBladOut = 0
                         TotBlad = 0
                         TotOut = 0
                         TotDrain = 0
@@ -317,7 +317,7 @@ Partial Public Class NS_IntakeOutputEntry
                         TotalIn = 0
                         TotalOut = 0
                         Qty = 0
-                        NOTOT = 0
+                        InfNGTOut = 0
 
                         'bind values to current row of corrosponding infusion column
 
@@ -349,7 +349,7 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("OtherInItemCode") = ""
                         drEntry("OtherInItemVal") = 0
                         drEntry("NGTOutVal") = 0
-                        NOTOT = 0
+                        InfNGTOut = 0
                         TotIn = 0
                         drEntry("OtherOutVal") = 0
                         TotOut = TotOut + 0
@@ -366,7 +366,7 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("OtherOutItem") = ""
                         drEntry("OtherOutItemCode") = ""
                         drEntry("OtherOutItemVal") = 0
-                        TotReg = TotReg + 0
+                        TotBladOut = TotBladOut + 0
                         drEntry("BladderInItem") = ""
                         drEntry("BladderInItemCode") = ""
                         drEntry("BladderInItemVal") = 0
@@ -377,11 +377,11 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("BladderOutItemVal") = 0
                         TotOutOth = TotOutOth + 0
 
-                        drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotReg + NOTOT + TotOutOth)
+                        drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotBladOut + InfNGTOut + TotOutOth)
                         drEntry("InfusionCheck") = dtInfusion.Rows(i)("ITN_SLNO")
 
                         TotalIn = (TotOral + TotPar + TotIn + TotBlad)
-                        TotalOut = (TotOut + TotDrain + TotUrine + TotOutOth + NOTOT + TotReg)
+                        TotalOut = (TotOut + TotDrain + TotUrine + TotOutOth + InfNGTOut + TotBladOut)
 
                         drEntry("InTotal") = TotalIn
                         drEntry("OutTotal") = TotalOut
@@ -402,7 +402,7 @@ Partial Public Class NS_IntakeOutputEntry
             Else
                 dtInfusion = dalEntry.GetInfutionforIntake(dateSel, dateSel.AddDays(1).Date, Request("IpNo"), "")
                 If dtInfusion.Rows.Count > 0 Then
-                    Dim NOTOT As Double
+                    Dim InfNGTOut As Double
                     Dim Qty As Double
 
                     For i As Integer = 0 To dtInfusion.Rows.Count - 1
@@ -412,7 +412,7 @@ Partial Public Class NS_IntakeOutputEntry
                         TotIn = 0
                         TotPar = 0
                         TotOth = 0
-                        TotReg = 0
+                        TotBladOut = 0
                         TotBlad = 0
                         TotOut = 0
                         TotDrain = 0
@@ -423,7 +423,7 @@ Partial Public Class NS_IntakeOutputEntry
                         TotalIn = 0
                         TotalOut = 0
                         Qty = 0
-                        NOTOT = 0
+                        InfNGTOut = 0
 
                         'bind values to current row of corrosponding infusion column
 
@@ -449,7 +449,7 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("OtherInItemCode") = ""
                         drEntry("OtherInItemVal") = 0
                         drEntry("NGTOutVal") = 0
-                        NOTOT = 0
+                        InfNGTOut = 0
                         TotIn = 0
                         drEntry("OtherOutVal") = 0
                         TotOut = TotOut + 0
@@ -466,7 +466,7 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("OtherOutItem") = ""
                         drEntry("OtherOutItemCode") = ""
                         drEntry("OtherOutItemVal") = 0
-                        TotReg = TotReg + 0
+                        TotBladOut = TotBladOut + 0
                         drEntry("BladderInItem") = ""
                         drEntry("BladderInItemCode") = ""
                         drEntry("BladderInItemVal") = 0
@@ -477,10 +477,10 @@ Partial Public Class NS_IntakeOutputEntry
                         drEntry("BladderOutItemVal") = 0
                         TotOutOth = TotOutOth + 0
 
-                        drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotReg + NOTOT + TotOutOth)
+                        drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotBladOut + InfNGTOut + TotOutOth)
                         drEntry("InfusionCheck") = dtInfusion.Rows(i)("ITN_SLNO")
                         drEntry("InTotal") = TotOral + TotPar + TotIn + TotBlad
-                        drEntry("OutTotal") = TotOut + TotDrain + TotUrine + TotOutOth + NOTOT + TotReg
+                        drEntry("OutTotal") = TotOut + TotDrain + TotUrine + TotOutOth + InfNGTOut + TotBladOut
 
                         dtEntry.Rows.Add(drEntry)
                     Next

@@ -53,8 +53,8 @@ Partial Class NS_IntakeOutputEntry
         Dim dTotalIntake As Double = 0
         Dim dTotalOutputs As Double = 0
         Dim dTotalOutBladderIrrigation As Double = 0
-        Dim dDrainage1 As Double = 0
-        Dim dSupplyTotal As Double = 0
+        Dim dBalance As Double = 0
+        Dim dInfusionTotal As Double = 0
         Dim dNGTOut As Double = 0
         Dim gf As New GenFunction
         Dim objIO As New IntakeOutputBLL
@@ -92,7 +92,7 @@ Partial Class NS_IntakeOutputEntry
                 dTotalOutputs = dTotalOutOther + dTotalOutDrainage + dTotalOutUrine + dTotalOutItemOther + dNGTOut + dTotalOutBladderIrrigation
                 ' This is always total intake minus total output. For example, intake 1500 and
                 ' output 1200 give 300, and a net loss comes out negative.
-                dDrainage1 = dTotalInOral + dTotalInParental + dTotalInOther + dTotalInBladderIrrigation + dIntakeNGT - (dTotalOutOther + dTotalOutDrainage + dTotalOutUrine + dTotalOutItemOther + dNGTOut + dTotalOutBladderIrrigation)
+                dBalance = dTotalInOral + dTotalInParental + dTotalInOther + dTotalInBladderIrrigation + dIntakeNGT - (dTotalOutOther + dTotalOutDrainage + dTotalOutUrine + dTotalOutItemOther + dNGTOut + dTotalOutBladderIrrigation)
 
                 ' With no selected date the infusion transfer total stays 0.
                 If hidSelDate.Value <> "" Then
@@ -105,7 +105,7 @@ Partial Class NS_IntakeOutputEntry
                     Dim dtEndDateTime As DateTime = dDateTime.AddDays(1) & " 05:59:00 AM"
                     ' A missing IpNo in the query string throws here, and the error ends in the
                     ' Catch.
-                    dSupplyTotal = objIO.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, dtBeginDateTime, dtEndDateTime, False)
+                    dInfusionTotal = objIO.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString.Trim, dtBeginDateTime, dtEndDateTime, False)
                 End If
                 ' This relies on the header being the first control of the repeater. If the
                 ' repeater has no header or was never bound, this throws.
@@ -127,7 +127,7 @@ Partial Class NS_IntakeOutputEntry
                     CType(.FindControl("hddr_hdnTotalOutItemOther"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutItemOther
                     CType(.FindControl("hddr_txtTotalNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dNGTOut
                     CType(.FindControl("hddr_hdnTotalNGT"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dNGTOut
-                    CType(.FindControl("hddr_hdnTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dDrainage1
+                    CType(.FindControl("hddr_hdnTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dBalance
                     ' txtIOBalance receives total intake, not the balance. The balance goes to
                     ' txtTotalInOutBalance.
                     CType(.FindControl("hddr_txtIOBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalIntake
@@ -136,9 +136,9 @@ Partial Class NS_IntakeOutputEntry
                     CType(.FindControl("hddr_hdnBladderIrrgn"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalInBladderIrrigation
                     CType(.FindControl("hddr_txtBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalOutBladderIrrigation
                     CType(.FindControl("hddr_hdnBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutBladderIrrigation
-                    CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dSupplyTotal
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dDrainage1
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dDrainage1
+                    CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dInfusionTotal
+                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
+                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
                     CType(.FindControl("txtIntakeNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dIntakeNGT
 
                 End With
@@ -161,16 +161,16 @@ Partial Class NS_IntakeOutputEntry
                     CType(.FindControl("hddr_hdnTotalOutItemOther"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutItemOther
                     CType(.FindControl("hddr_txtTotalNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dNGTOut
                     CType(.FindControl("hddr_hdnTotalNGT"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dNGTOut
-                    CType(.FindControl("hddr_hdnTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dDrainage1
+                    CType(.FindControl("hddr_hdnTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dBalance
                     CType(.FindControl("hddr_txtIOBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalIntake
                     CType(.FindControl("hddr_txtOutTotal"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalOutputs
                     CType(.FindControl("hddr_txtBladderIrrgIn"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalInBladderIrrigation
                     CType(.FindControl("hddr_hdnBladderIrrgn"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalInBladderIrrigation
                     CType(.FindControl("hddr_txtBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalOutBladderIrrigation
                     CType(.FindControl("hddr_hdnBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutBladderIrrigation
-                    CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dSupplyTotal
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dDrainage1
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dDrainage1
+                    CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dInfusionTotal
+                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
+                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
                     CType(.FindControl("txtIntakeNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dIntakeNGT
 
                 End With
