@@ -126,7 +126,6 @@ Partial Public Class NS_IntakeOutputEntry
             End If
         End If
 
-        Dim objFn As New GenFunction
         If (e.Item.ItemType = ListItemType.Footer) Then
             Dim thFooterBladderItem As HtmlTableCell
             thFooterBladderItem = CType(e.Item.FindControl("thFooterBladderItem"), HtmlTableCell)
@@ -236,18 +235,16 @@ Partial Public Class NS_IntakeOutputEntry
     ''' </summary>
     Protected Sub rptr_History_ItemCommand(ByVal source As Object, ByVal e As System.Web.UI.WebControls.RepeaterCommandEventArgs) Handles rptr_History.ItemCommand
         Try
-            Dim itemEditcount As Integer = 0
             Dim itemSlCount As Integer = 0
             Dim objFn As New GenFunction
-            Dim dtInout As New DataTable
+            Dim dtInout As DataTable
             Dim dtEntryDetailrepeat As DataTable
             Dim objdto As New IntakeOutputDto
             Dim objBLL As New IntakeOutputBLL
             Dim strSelDate As String = ""
-            Dim dtTrans As New DateTime
             Dim dblInTranflow As Double = 0
 
-            Dim dtInfusion As New DataTable
+            Dim dtInfusion As DataTable
             Select Case e.CommandName
                 Case "EditRow"
                     objdto.IPNO = Request("IPNo")
@@ -305,7 +302,6 @@ Partial Public Class NS_IntakeOutputEntry
                     ' If the day has no summary row, nothing is rebound and the page keeps what it
                     ' last showed.
                     If Not dtInout Is Nothing AndAlso dtInout.Rows.Count > 0 Then
-                        dtEntryDetailrepeat = New DataTable
                         ' Only the first summary row is used. Its SLNO keys the entry-detail and
                         ' infusion lookups below.
                         hdnDbserialNo.Value = dtInout.Rows(0)("SLNO")
@@ -366,7 +362,7 @@ Partial Public Class NS_IntakeOutputEntry
                             dblInOralItem = dblInOralItem + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_ORA"))
                             If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_PAR")) Then
 
-                                Dim dttemp As New DataTable
+                                Dim dttemp As DataTable
                                 dttemp = objBLL.GetInOutItem("", "", "SECONDIN", "1", dtEntryDetailrepeat.Rows(entryIndex).Item("ITEM_PAR").ToString, "")
                                 If dttemp.Rows.Count > 0 Then
                                     drEntrytbl.Item("ParentInItem") = dttemp.Rows(0).Item("ITEM")
@@ -508,33 +504,25 @@ Partial Public Class NS_IntakeOutputEntry
                                 ngtOut = 0
                                 othIn = 0
                                 drEntrytbl.Item("OtherOutVal") = 0
-                                othOut += 0
                                 drEntrytbl.Item("DrainOutVal1") = 0
 
-                                drainOutVal += 0
                                 drEntrytbl.Item("DrainOutVal2") = 0
-                                drainOutVal += 0
                                 drEntrytbl.Item("DrainOutVal3") = 0
-                                drainOutVal += 0
                                 drEntrytbl.Item("DrainOutVal4") = 0
-                                drainOutVal += 0
                                 drEntrytbl.Item("UrineOutVal") = 0
                                 urineOut = 0
                                 drEntrytbl.Item("BladderInItem") = ""
                                 drEntrytbl.Item("BladderInItemCode") = ""
                                 drEntrytbl.Item("BladderInItemVal") = 0
-                                bladderIn += 0
 
                                 drEntrytbl.Item("BladderOutItem") = ""
                                 drEntrytbl.Item("BladderOutItemCode") = ""
                                 drEntrytbl.Item("BladderOutItemVal") = 0
-                                bladderOut += 0
 
                                 drEntrytbl.Item("OtherOutItem") = ""
                                 drEntrytbl.Item("OtherOutItemCode") = ""
 
                                 drEntrytbl.Item("OtherOutItemVal") = 0
-                                othItemOut += 0
                                 ' Every term except parentVal is zero here, so the row balance
                                 ' equals ITN_QTY; an infusion of 500 gives a balance of 500.
                                 itemBal = OralItemVal + parentVal + othIn + bladderIn - (othOut + drainOutVal + urineOut + othItemOut + ngtOut + bladderOut)

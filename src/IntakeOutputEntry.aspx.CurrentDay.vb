@@ -11,11 +11,11 @@ Partial Public Class NS_IntakeOutputEntry
     ''' only and disables preview.
     ''' </summary>
     Private Sub checkIfEntryAdded()
-        Dim ION_DT As New DataTable
+        Dim ION_DT As DataTable
         Dim oObjDto As New IntakeOutputDto
         Dim oObjBll As New IntakeOutputBLL
         Dim oGenFn As New GenFunction
-        Dim oInfusionTransDt As New DataTable
+        Dim oInfusionTransDt As DataTable
         Try
 
             ' A missing IpNo makes ToString throw on Nothing. The catch below only logs it, so the
@@ -107,7 +107,7 @@ Partial Public Class NS_IntakeOutputEntry
             Dim dr As DataRow
 
             If ION_DT IsNot Nothing AndAlso ION_DT.Rows.Count > 0 Then
-                Dim DtInOutEntryDetails As New DataTable
+                Dim DtInOutEntryDetails As DataTable
 
                 Dim i As Integer
                 ' Only the first summary row is used, and its SLNO keys both the entry details and
@@ -308,15 +308,10 @@ Partial Public Class NS_IntakeOutputEntry
                         OthInSubTot = 0
 
                         dr("OtherOutVal") = 0
-                        OtherOutSubTot += 0
                         dr("DrainOutVal1") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal2") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal3") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal4") = 0
-                        DrainOutSubTot += 0
                         dr("UrineOutVal") = 0
                         UrineOutSubTot = 0
 
@@ -324,17 +319,14 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("OtherOutItem") = ""
                         dr("OtherOutItemCode") = ""
                         dr("OtherOutItemVal") = 0
-                        OtherOutItemSubTot += 0
 
                         dr("BladderInItem") = ""
                         dr("BladderInItemCode") = ""
                         dr("BladderInItemVal") = 0
-                        BladderInSubTot += 0
 
                         dr("BladderOutItem") = ""
                         dr("BladderOutItemCode") = ""
                         dr("BladderOutItemVal") = 0
-                        BladderOutSubTot += 0
 
                         ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("ItemInOutBal") = ItemBalance
@@ -409,15 +401,10 @@ Partial Public Class NS_IntakeOutputEntry
 
 
                         dr("OtherOutVal") = 0
-                        OtherOutSubTot += 0
                         dr("DrainOutVal1") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal2") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal3") = 0
-                        DrainOutSubTot += 0
                         dr("DrainOutVal4") = 0
-                        DrainOutSubTot += 0
                         dr("UrineOutVal") = 0
                         UrineOutSubTot = 0
 
@@ -425,17 +412,14 @@ Partial Public Class NS_IntakeOutputEntry
                         dr("OtherOutItem") = ""
                         dr("OtherOutItemCode") = ""
                         dr("OtherOutItemVal") = 0
-                        OtherOutItemSubTot += 0
 
                         dr("BladderInItem") = ""
                         dr("BladderInItemCode") = ""
                         dr("BladderInItemVal") = 0
-                        BladderInSubTot += 0
 
                         dr("BladderOutItem") = ""
                         dr("BladderOutItemCode") = ""
                         dr("BladderOutItemVal") = 0
-                        BladderOutSubTot += 0
 
                         ItemBalance = (oralIntakeSubTotal + ParentalInSubTot + OthInSubTot + BladderInSubTot) - (OtherOutSubTot + DrainOutSubTot + UrineOutSubTot + OtherOutItemSubTot + NGTOutSubTot + BladderOutSubTot)
                         dr("ItemInOutBal") = ItemBalance
@@ -505,7 +489,6 @@ Partial Public Class NS_IntakeOutputEntry
                 txtbalance.Value = infusiontransQty
             End If
 
-            rptDateControl = Nothing
 
             Dim RptHDateControl As System.Web.UI.Control = RptHead.Controls.Item(0).Controls.Item(0)
             If dMinDate <= dCurDate And dMaxDate > dCurDate Then
@@ -519,7 +502,6 @@ Partial Public Class NS_IntakeOutputEntry
                 Dim txtbalance As HtmlControls.HtmlInputText = RptHDateControl.FindControl("hddr_txtInsfTransBalance")
                 txtbalance.Value = infusiontransQty
             End If
-            RptHDateControl = Nothing
 
 
         Catch ex As Exception

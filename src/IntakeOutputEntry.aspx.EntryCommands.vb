@@ -16,7 +16,6 @@ Partial Class NS_IntakeOutputEntry
         ' Columns are added without a type, so each one is a String column. The ItemSlno filters
         ' below therefore quote the value and compare it as text.
         Dim dtFixedInOutCharting As New DataTable
-        Dim RptItems As Repeater
         Dim dateval As String
         Dim dRow As DataRow
         Dim Slno, returnslno As Integer
@@ -63,34 +62,9 @@ Partial Class NS_IntakeOutputEntry
 
         Select Case e.CommandName
             Case "AddRow"
-                Dim FooterTime As HtmlInputText
-                Dim FooterInOralItem As HtmlInputText
-                Dim FooterInOralItemVal As HtmlInputText
-                Dim FooterInParentalItem As HtmlInputText
-                Dim FooterInParentalItemVal As HtmlInputText
-                Dim FooterInOtherItem As HtmlInputText
-                Dim FooterInOtherItemVal As HtmlInputText
-                Dim FooterOutOtherVal As HtmlInputText
-                Dim FooterOutDrainItemVal1 As HtmlInputText
-                Dim FooterOutDrainItemVal2 As HtmlInputText
-                Dim FooterOutDrainItemVal3 As HtmlInputText
-                Dim FooterOutDrainItemVal4 As HtmlInputText
-                Dim FooterOutUrineItemVal As HtmlInputText
-                Dim FooterOutOtherItem As HtmlInputText
-                Dim FooterOutOtherItemVal As HtmlInputText
-                Dim FooterInOutBalVal As HtmlInputText
-                Dim FooterNGTOutVal As HtmlInputText
-                Dim FooterRemarks As HtmlInputText
-                Dim FooterInTakeTotal As HtmlInputText
-                Dim FooterOutTakeTotal As HtmlInputText
-
-                Dim TimeChk As String
-                Dim InOralVal As String
-                Dim timeflag As Boolean
                 Dim dt As DateTime
                 Dim seltimeval As DateTime
-                Dim selectedDate, selecteddateto, chkselect, FromdateStr, TodateStr As DateTime
-                Dim chkselecteddate, chkselecteddateto As String
+                Dim selecteddateto As DateTime
                 Dim lvitem As Control
                 ' The footer is the last child of the repeater, and its controls sit inside
                 ' Controls(0). This needs a FooterTemplate, and the same lookup is used by every
@@ -117,13 +91,6 @@ Partial Class NS_IntakeOutputEntry
                             ' format alone.
                             If hidSelDate.Value <> "" Then
                                 objval.ConvertToDate(hidSelDate.Value, selecteddateto, "dd/MM/yyyy")
-                                chkselecteddate = selecteddateto & " " & "06:00:00 AM"
-                                objval.ConvertToDate(chkselecteddate, chkselect, "MM/dd/yyyy hh:mm:ss tt")
-                                TodateStr = chkselect.AddDays(1)
-                                chkselecteddateto = TodateStr.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & " " & "06:00:00 AM"
-
-                                objval.ConvertToDate(chkselecteddateto, selectedDate, "MM/dd/yyyy hh:mm:ss tt")
-
                                 ' The window is checked on calendar dates only. With selected day
                                 ' D, a time dated D or D+1 passes and any other date is refused.
                                 ' The 6 AM limits reach the page separately through hdnminDate and
@@ -159,7 +126,6 @@ Partial Class NS_IntakeOutputEntry
                 End If
 
 
-                InOralVal = DirectCast(lvitem.FindControl("txt_FooterInOralVal"), HtmlInputText).Value
                 ' An empty amount is written back as "0" (an Integer assigned to the String Value,
                 ' which needs Option Strict Off), so the row copied later always carries a value.
                 ' A non-zero amount needs either typed item text or a picked item code. For
@@ -258,8 +224,6 @@ Partial Class NS_IntakeOutputEntry
                     Exit Sub
                 End If
 
-                lvitem = Nothing
-                RptItems = rptr_InOutEntry
                 dtFixedInOutCharting.Clear()
 
                 ' Copies every listed row back from its hidden fields. slno is renumbered 1..n in
@@ -268,44 +232,44 @@ Partial Class NS_IntakeOutputEntry
                     dRow = dtFixedInOutCharting.NewRow()
                     Slno = Slno + 1
                     dRow("slno") = Slno
-                    dRow("ItemSlno") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value
-                    dRow("DbSerialNo") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnDBSerialNo"), HtmlInputHidden).Value
-                    dRow("ItemCancel") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemCancel"), HtmlInputHidden).Value
-                    dRow("ItemOrder") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemOrder"), HtmlInputHidden).Value
+                    dRow("ItemSlno") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value
+                    dRow("DbSerialNo") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnDBSerialNo"), HtmlInputHidden).Value
+                    dRow("ItemCancel") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemCancel"), HtmlInputHidden).Value
+                    dRow("ItemOrder") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemOrder"), HtmlInputHidden).Value
 
-                    dRow("InOutTime") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_InOutTime"), HtmlInputHidden).Value
-                    dRow("OralInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItem"), HtmlInputHidden).Value
-                    dRow("IntakeNGT") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnIntakeNGT"), HtmlInputHidden).Value
-                    dRow("OralInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItemCode"), HtmlInputHidden).Value
-                    dRow("OralInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItemVal"), HtmlInputHidden).Value
-                    dRow("ParentInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItem"), HtmlInputHidden).Value
-                    dRow("ParentInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItemCode"), HtmlInputHidden).Value
-                    dRow("ParentInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItemVal"), HtmlInputHidden).Value
-                    dRow("OtherInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItem"), HtmlInputHidden).Value
-                    dRow("OtherInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItemCode"), HtmlInputHidden).Value
-                    dRow("OtherInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItemVal"), HtmlInputHidden).Value
-                    dRow("OtherOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutVal"), HtmlInputHidden).Value
-                    dRow("DrainOutVal1") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal1"), HtmlInputHidden).Value
-                    dRow("DrainOutVal2") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal2"), HtmlInputHidden).Value
-                    dRow("DrainOutVal3") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal3"), HtmlInputHidden).Value
-                    dRow("DrainOutVal4") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal4"), HtmlInputHidden).Value
-                    dRow("UrineOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_UrineOutVal"), HtmlInputHidden).Value
-                    dRow("OtherOutItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItem"), HtmlInputHidden).Value
-                    dRow("OtherOutItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItemCode"), HtmlInputHidden).Value
-                    dRow("OtherOutItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItemVal"), HtmlInputHidden).Value
-                    dRow("ItemInOutBal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ItemInOutBal"), HtmlInputHidden).Value
-                    dRow("NGTOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_NGTOutVal"), HtmlInputHidden).Value
-                    dRow("InfusionCheck") = DirectCast(RptItems.Items(fxcnt).FindControl("hidInfusion"), HtmlInputHidden).Value
-                    dRow("Remarks") = DirectCast(RptItems.Items(fxcnt).FindControl("hidRemarks"), HtmlInputHidden).Value
-                    dRow("InTotal") = DirectCast(RptItems.Items(fxcnt).FindControl("hidInTotal"), HtmlInputHidden).Value
-                    dRow("OutTotal") = DirectCast(RptItems.Items(fxcnt).FindControl("hidOutTotal"), HtmlInputHidden).Value
+                    dRow("InOutTime") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_InOutTime"), HtmlInputHidden).Value
+                    dRow("OralInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItem"), HtmlInputHidden).Value
+                    dRow("IntakeNGT") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnIntakeNGT"), HtmlInputHidden).Value
+                    dRow("OralInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItemCode"), HtmlInputHidden).Value
+                    dRow("OralInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItemVal"), HtmlInputHidden).Value
+                    dRow("ParentInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItem"), HtmlInputHidden).Value
+                    dRow("ParentInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItemCode"), HtmlInputHidden).Value
+                    dRow("ParentInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItemVal"), HtmlInputHidden).Value
+                    dRow("OtherInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItem"), HtmlInputHidden).Value
+                    dRow("OtherInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItemCode"), HtmlInputHidden).Value
+                    dRow("OtherInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItemVal"), HtmlInputHidden).Value
+                    dRow("OtherOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutVal"), HtmlInputHidden).Value
+                    dRow("DrainOutVal1") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal1"), HtmlInputHidden).Value
+                    dRow("DrainOutVal2") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal2"), HtmlInputHidden).Value
+                    dRow("DrainOutVal3") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal3"), HtmlInputHidden).Value
+                    dRow("DrainOutVal4") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal4"), HtmlInputHidden).Value
+                    dRow("UrineOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_UrineOutVal"), HtmlInputHidden).Value
+                    dRow("OtherOutItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItem"), HtmlInputHidden).Value
+                    dRow("OtherOutItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItemCode"), HtmlInputHidden).Value
+                    dRow("OtherOutItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItemVal"), HtmlInputHidden).Value
+                    dRow("ItemInOutBal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ItemInOutBal"), HtmlInputHidden).Value
+                    dRow("NGTOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_NGTOutVal"), HtmlInputHidden).Value
+                    dRow("InfusionCheck") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidInfusion"), HtmlInputHidden).Value
+                    dRow("Remarks") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidRemarks"), HtmlInputHidden).Value
+                    dRow("InTotal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidInTotal"), HtmlInputHidden).Value
+                    dRow("OutTotal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidOutTotal"), HtmlInputHidden).Value
 
-                    dRow("BladderInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItem"), HtmlInputHidden).Value
-                    dRow("BladderInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItemCode"), HtmlInputHidden).Value
-                    dRow("BladderInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItemVal"), HtmlInputHidden).Value
-                    dRow("BladderOutItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItem"), HtmlInputHidden).Value
-                    dRow("BladderOutItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItemCode"), HtmlInputHidden).Value
-                    dRow("BladderOutItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItemVal"), HtmlInputHidden).Value
+                    dRow("BladderInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItem"), HtmlInputHidden).Value
+                    dRow("BladderInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItemCode"), HtmlInputHidden).Value
+                    dRow("BladderInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItemVal"), HtmlInputHidden).Value
+                    dRow("BladderOutItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItem"), HtmlInputHidden).Value
+                    dRow("BladderOutItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItemCode"), HtmlInputHidden).Value
+                    dRow("BladderOutItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItemVal"), HtmlInputHidden).Value
 
 
                     ' Ends holding the ItemSlno of the last listed row, and a new row gets that
@@ -313,7 +277,6 @@ Partial Class NS_IntakeOutputEntry
                     returnslno = dRow("ItemSlno")
                     dtFixedInOutCharting.Rows.Add(dRow)
                 Next
-                RptItems = Nothing
                 Dim lvitem1 As Control
                 lvitem1 = rptr_InOutEntry.Controls(rptr_InOutEntry.Controls.Count - 1).Controls(0)
                 ' hidFootItemSlno is filled by EditRow. When it matches a listed row, the footer
@@ -386,7 +349,6 @@ Partial Class NS_IntakeOutputEntry
 
                 hdnminDate.Value = seltimeval.ToString("MM/dd/yyyy") & " 06:00 AM"
 
-                lvitem1 = Nothing
 
                 dtFixedInOutCharting.AcceptChanges()
 
@@ -411,14 +373,12 @@ Partial Class NS_IntakeOutputEntry
             ' Loads the chosen row into the footer for editing. Nothing is rebound, so the list
             ' stays as rendered and no row changes until AddRow.
             Case "EditRow"
-                Dim RptItems1 As Repeater
-                RptItems1 = rptr_InOutEntry
                 dtFixedInOutCharting.Clear()
                 Dim ctlIO As Control
                 For fxcnt As Integer = 0 To rptr_InOutEntry.Items.Count - 1
                     ' CommandArgument carries the row's ItemSlno (hdnItemId). When no row matches,
                     ' the footer is left as it was.
-                    If e.CommandArgument = DirectCast(RptItems1.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value Then
+                    If e.CommandArgument = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value Then
                         ctlIO = rptr_InOutEntry.Controls(rptr_InOutEntry.Controls.Count - 1).Controls(0)
 
                         ' Writing the row's id here is what makes the next AddRow overwrite this
@@ -465,61 +425,57 @@ Partial Class NS_IntakeOutputEntry
 
                         DirectCast(ctlIO.FindControl("txtIntakeNGTItem"), HtmlInputText).Value = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnIntakeNGT"), HtmlInputHidden).Value
 
-                        ctlIO = Nothing
 
                     End If
                 Next
-                RptItems1 = Nothing
 
 
             ' Cancelling keeps the row. It is rebuilt like the others and only its ItemCancel flag
             ' becomes "C", so it stays listed with its DbSerialNo and ItemSlno.
             Case "DeleteRow"
-                RptItems = rptr_InOutEntry
                 dtFixedInOutCharting.Clear()
                 For fxcnt As Integer = 0 To rptr_InOutEntry.Items.Count - 1
                     dRow = dtFixedInOutCharting.NewRow()
                     Slno = Slno + 1
                     dRow("slno") = Slno
-                    dRow("ItemSlno") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value
-                    dRow("DbSerialNo") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnDBSerialNo"), HtmlInputHidden).Value
-                    dRow("ItemCancel") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemCancel"), HtmlInputHidden).Value
-                    dRow("ItemOrder") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnItemOrder"), HtmlInputHidden).Value
-                    dRow("InOutTime") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_InOutTime"), HtmlInputHidden).Value
-                    dRow("OralInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItem"), HtmlInputHidden).Value
-                    dRow("IntakeNGT") = DirectCast(RptItems.Items(fxcnt).FindControl("hdnIntakeNGT"), HtmlInputHidden).Value
-                    dRow("OralInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItemCode"), HtmlInputHidden).Value
-                    dRow("OralInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OralInItemVal"), HtmlInputHidden).Value
-                    dRow("ParentInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItem"), HtmlInputHidden).Value
-                    dRow("ParentInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItemCode"), HtmlInputHidden).Value
-                    dRow("ParentInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ParentInItemVal"), HtmlInputHidden).Value
-                    dRow("OtherInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItem"), HtmlInputHidden).Value
-                    dRow("OtherInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItemCode"), HtmlInputHidden).Value
-                    dRow("OtherInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherInItemVal"), HtmlInputHidden).Value
-                    dRow("OtherOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutVal"), HtmlInputHidden).Value
-                    dRow("DrainOutVal1") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal1"), HtmlInputHidden).Value
-                    dRow("DrainOutVal2") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal2"), HtmlInputHidden).Value
-                    dRow("DrainOutVal3") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal3"), HtmlInputHidden).Value
-                    dRow("DrainOutVal4") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_DrainOutVal4"), HtmlInputHidden).Value
-                    dRow("UrineOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_UrineOutVal"), HtmlInputHidden).Value
-                    dRow("OtherOutItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItem"), HtmlInputHidden).Value
-                    dRow("OtherOutItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItemCode"), HtmlInputHidden).Value
-                    dRow("OtherOutItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_OtherOutItemVal"), HtmlInputHidden).Value
-                    dRow("ItemInOutBal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_ItemInOutBal"), HtmlInputHidden).Value
-                    dRow("NGTOutVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_NGTOutVal"), HtmlInputHidden).Value
-                    dRow("InfusionCheck") = DirectCast(RptItems.Items(fxcnt).FindControl("hidInfusion"), HtmlInputHidden).Value
-                    dRow("Remarks") = DirectCast(RptItems.Items(fxcnt).FindControl("hidRemarks"), HtmlInputHidden).Value
-                    dRow("InTotal") = DirectCast(RptItems.Items(fxcnt).FindControl("hidInTotal"), HtmlInputHidden).Value
-                    dRow("OutTotal") = DirectCast(RptItems.Items(fxcnt).FindControl("hidOutTotal"), HtmlInputHidden).Value
-                    dRow("BladderInItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItem"), HtmlInputHidden).Value
-                    dRow("BladderInItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItemCode"), HtmlInputHidden).Value
-                    dRow("BladderInItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderInItemVal"), HtmlInputHidden).Value
-                    dRow("BladderOutItem") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItem"), HtmlInputHidden).Value
-                    dRow("BladderOutItemCode") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItemCode"), HtmlInputHidden).Value
-                    dRow("BladderOutItemVal") = DirectCast(RptItems.Items(fxcnt).FindControl("hdn_BladderOutItemVal"), HtmlInputHidden).Value
+                    dRow("ItemSlno") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemId"), HtmlInputHidden).Value
+                    dRow("DbSerialNo") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnDBSerialNo"), HtmlInputHidden).Value
+                    dRow("ItemCancel") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemCancel"), HtmlInputHidden).Value
+                    dRow("ItemOrder") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnItemOrder"), HtmlInputHidden).Value
+                    dRow("InOutTime") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_InOutTime"), HtmlInputHidden).Value
+                    dRow("OralInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItem"), HtmlInputHidden).Value
+                    dRow("IntakeNGT") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdnIntakeNGT"), HtmlInputHidden).Value
+                    dRow("OralInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItemCode"), HtmlInputHidden).Value
+                    dRow("OralInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OralInItemVal"), HtmlInputHidden).Value
+                    dRow("ParentInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItem"), HtmlInputHidden).Value
+                    dRow("ParentInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItemCode"), HtmlInputHidden).Value
+                    dRow("ParentInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ParentInItemVal"), HtmlInputHidden).Value
+                    dRow("OtherInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItem"), HtmlInputHidden).Value
+                    dRow("OtherInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItemCode"), HtmlInputHidden).Value
+                    dRow("OtherInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherInItemVal"), HtmlInputHidden).Value
+                    dRow("OtherOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutVal"), HtmlInputHidden).Value
+                    dRow("DrainOutVal1") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal1"), HtmlInputHidden).Value
+                    dRow("DrainOutVal2") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal2"), HtmlInputHidden).Value
+                    dRow("DrainOutVal3") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal3"), HtmlInputHidden).Value
+                    dRow("DrainOutVal4") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_DrainOutVal4"), HtmlInputHidden).Value
+                    dRow("UrineOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_UrineOutVal"), HtmlInputHidden).Value
+                    dRow("OtherOutItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItem"), HtmlInputHidden).Value
+                    dRow("OtherOutItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItemCode"), HtmlInputHidden).Value
+                    dRow("OtherOutItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_OtherOutItemVal"), HtmlInputHidden).Value
+                    dRow("ItemInOutBal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_ItemInOutBal"), HtmlInputHidden).Value
+                    dRow("NGTOutVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_NGTOutVal"), HtmlInputHidden).Value
+                    dRow("InfusionCheck") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidInfusion"), HtmlInputHidden).Value
+                    dRow("Remarks") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidRemarks"), HtmlInputHidden).Value
+                    dRow("InTotal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidInTotal"), HtmlInputHidden).Value
+                    dRow("OutTotal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hidOutTotal"), HtmlInputHidden).Value
+                    dRow("BladderInItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItem"), HtmlInputHidden).Value
+                    dRow("BladderInItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItemCode"), HtmlInputHidden).Value
+                    dRow("BladderInItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderInItemVal"), HtmlInputHidden).Value
+                    dRow("BladderOutItem") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItem"), HtmlInputHidden).Value
+                    dRow("BladderOutItemCode") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItemCode"), HtmlInputHidden).Value
+                    dRow("BladderOutItemVal") = DirectCast(rptr_InOutEntry.Items(fxcnt).FindControl("hdn_BladderOutItemVal"), HtmlInputHidden).Value
                     dtFixedInOutCharting.Rows.Add(dRow)
                 Next
-                RptItems = Nothing
                 ' Finds the row by the ItemSlno passed as the command argument, compared as text.
                 dRow = dtFixedInOutCharting.Select("ItemSlno='" & e.CommandArgument.ToString & "'").FirstOrDefault()
 
@@ -579,7 +535,6 @@ Partial Class NS_IntakeOutputEntry
                 DirectCast(ctlFooter.FindControl("hdn_FooterBladderOutItemCode"), HtmlInputHidden).Value = ""
                 DirectCast(ctlFooter.FindControl("txt_FooterBladderOutVal"), HtmlInputText).Value = "0"
                 DirectCast(ctlFooter.FindControl("txtIntakeNGTItem"), HtmlInputText).Value = ""
-                ctlFooter = Nothing
         End Select
         ' These client calls run after every command that does not exit early, including EditRow,
         ' DeleteRow and ClearTxt, which register no scripts of their own.
@@ -589,17 +544,7 @@ Partial Class NS_IntakeOutputEntry
 
         objval.RunScript(Me, "DivlistHeight();", False)
         objval.RunScript(Me, "Initializedatepicker();", True)
-        ' Builds the current day's 6 AM window from the server clock. currdate is replaced below
-        ' when a day is selected.
-        Dim todayval, nextdatefrom6STR, Fromdate, Todate As String
-        todayval = DateTime.Now.ToString("dd/MM/yyyy hh:mm tt", CultureInfo.InvariantCulture)
-        nextdatefrom6STR = DateTime.Now.AddDays(1).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & " " & "06:00 AM"
-        Fromdate = DateTime.Now.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) & " " & "06:00 AM"
-        Dim nextdatefrom6, FromdateSal, ordertime, currdate, fcdateorder, currdateSal As DateTime
-
-        objval.ConvertToDate(nextdatefrom6STR, nextdatefrom6, "dd/MM/yyyy hh:mm tt")
-        objval.ConvertToDate(Fromdate, FromdateSal, "dd/MM/yyyy hh:mm tt")
-        objval.ConvertToDate(todayval, currdate, "dd/MM/yyyy hh:mm tt")
+        Dim currdate, currdateSal As DateTime
 
 
         ' With a selected day D, the header label of both repeaters shows "D-D+1" in dd/MM/yyyy.
@@ -614,11 +559,8 @@ Partial Class NS_IntakeOutputEntry
             ctlIO = rptr_InOutEntry.Controls(0).Controls(0)
             DirectCast(ctlIO.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & currdate.AddDays(1).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
 
-            ctlIO = Nothing
-
             ctlIO = RptHead.Controls(0).Controls(0)
             DirectCast(ctlIO.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & currdate.AddDays(1).ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
-            ctlIO = Nothing
             hdnminDate.Value = currdate.ToString("MM/dd/yyyy", CultureInfo.InvariantCulture) & " " & "06:00 AM"
             ' hidSelDate parses to midnight, so this is D+1 at 00:00, and only its date part
             ' reaches the string.

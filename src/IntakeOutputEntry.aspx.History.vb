@@ -20,7 +20,6 @@ Partial Public Class NS_IntakeOutputEntry
         Try
             objIOCommon.IPNO = Request.QueryString("IpNo").ToString.Trim
             dblInfusionTotal = 0
-            dtResult = New DataTable
             dtResultData = New DataTable
 
             strCurrentDate = Date.Now().ToString("dd/MM/yyyy hh:mm tt", Globalization.CultureInfo.InvariantCulture)

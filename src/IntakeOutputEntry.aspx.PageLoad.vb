@@ -9,7 +9,7 @@ Partial Class NS_IntakeOutputEntry
         ' Page Level Declarations
         ' -----------------------------------
         Dim lgen As New GenFunction : Dim oBLL_NurseStat As Cylaza.Sysatro.CAS.Domain.NurseStationBLL
-        Dim nurse As New NurseStationDto
+        Dim nurse As NurseStationDto
         oBLL_NurseStat = New NurseStationBLL
         '---------------------------------------
         '1.  Page First Load 

@@ -43,12 +43,12 @@ Partial Public Class NS_IntakeOutputEntry
     ''' time-picker window.
     ''' </summary>
     Private Sub LoadPreviousData()
-        Dim dtEntryRes As New DataTable()
+        Dim dtEntryRes As DataTable
         Dim xfrDTO As New IntakeOutputDto
         Dim dalEntry As New IntakeOutputBLL
         Dim objGen As New GenFunction
         Dim dtCurEntry As New DataTable()
-        Dim dtInfusion As New DataTable()
+        Dim dtInfusion As DataTable
         Dim dateSel As DateTime
         Dim dtEntry As DataTable
         Dim drEntry As DataRow
@@ -297,7 +297,6 @@ Partial Public Class NS_IntakeOutputEntry
                 'Infusion intake to be added
                 If dtInfusion.Rows.Count > 0 Then
                     Dim InfNGTOut As Double
-                    Dim Qty As Double
                     'loop for all infusions
                     For i As Integer = 0 To dtInfusion.Rows.Count - 1
 
@@ -316,7 +315,6 @@ Partial Public Class NS_IntakeOutputEntry
                         TotalBal = 0
                         TotalIn = 0
                         TotalOut = 0
-                        Qty = 0
                         InfNGTOut = 0
 
                         'bind values to current row of corrosponding infusion column
@@ -352,30 +350,22 @@ Partial Public Class NS_IntakeOutputEntry
                         InfNGTOut = 0
                         TotIn = 0
                         drEntry("OtherOutVal") = 0
-                        TotOut = TotOut + 0
                         drEntry("DrainOutVal1") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal2") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal3") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal4") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("UrineOutVal") = 0
                         TotUrine = 0
                         drEntry("OtherOutItem") = ""
                         drEntry("OtherOutItemCode") = ""
                         drEntry("OtherOutItemVal") = 0
-                        TotBladOut = TotBladOut + 0
                         drEntry("BladderInItem") = ""
                         drEntry("BladderInItemCode") = ""
                         drEntry("BladderInItemVal") = 0
-                        TotBlad = TotBlad + 0
 
                         drEntry("BladderOutItem") = ""
                         drEntry("BladderOutItemCode") = ""
                         drEntry("BladderOutItemVal") = 0
-                        TotOutOth = TotOutOth + 0
 
                         drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotBladOut + InfNGTOut + TotOutOth)
                         drEntry("InfusionCheck") = dtInfusion.Rows(i)("ITN_SLNO")
@@ -403,7 +393,6 @@ Partial Public Class NS_IntakeOutputEntry
                 dtInfusion = dalEntry.GetInfutionforIntake(dateSel, dateSel.AddDays(1).Date, Request("IpNo"), "")
                 If dtInfusion.Rows.Count > 0 Then
                     Dim InfNGTOut As Double
-                    Dim Qty As Double
 
                     For i As Integer = 0 To dtInfusion.Rows.Count - 1
 
@@ -422,7 +411,6 @@ Partial Public Class NS_IntakeOutputEntry
                         TotalBal = 0
                         TotalIn = 0
                         TotalOut = 0
-                        Qty = 0
                         InfNGTOut = 0
 
                         'bind values to current row of corrosponding infusion column
@@ -452,30 +440,22 @@ Partial Public Class NS_IntakeOutputEntry
                         InfNGTOut = 0
                         TotIn = 0
                         drEntry("OtherOutVal") = 0
-                        TotOut = TotOut + 0
                         drEntry("DrainOutVal1") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal2") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal3") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("DrainOutVal4") = 0
-                        TotDrain = TotDrain + 0
                         drEntry("UrineOutVal") = 0
                         TotUrine = 0
                         drEntry("OtherOutItem") = ""
                         drEntry("OtherOutItemCode") = ""
                         drEntry("OtherOutItemVal") = 0
-                        TotBladOut = TotBladOut + 0
                         drEntry("BladderInItem") = ""
                         drEntry("BladderInItemCode") = ""
                         drEntry("BladderInItemVal") = 0
-                        TotBlad = TotBlad + 0
 
                         drEntry("BladderOutItem") = ""
                         drEntry("BladderOutItemCode") = ""
                         drEntry("BladderOutItemVal") = 0
-                        TotOutOth = TotOutOth + 0
 
                         drEntry("ItemInOutBal") = TotOral + TotPar + TotIn + TotBlad - (TotOut + TotDrain + TotUrine + TotBladOut + InfNGTOut + TotOutOth)
                         drEntry("InfusionCheck") = dtInfusion.Rows(i)("ITN_SLNO")

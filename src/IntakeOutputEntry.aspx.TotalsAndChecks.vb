@@ -138,7 +138,6 @@ Partial Class NS_IntakeOutputEntry
                     CType(.FindControl("hddr_hdnBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutBladderIrrigation
                     CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dInfusionTotal
                     CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
                     CType(.FindControl("txtIntakeNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dIntakeNGT
 
                 End With
@@ -169,7 +168,6 @@ Partial Class NS_IntakeOutputEntry
                     CType(.FindControl("hddr_txtBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputText).Value = dTotalOutBladderIrrigation
                     CType(.FindControl("hddr_hdnBladderIrrgOut"), System.Web.UI.HtmlControls.HtmlInputHidden).Value = dTotalOutBladderIrrigation
                     CType(.FindControl("hddr_txtInsfTransBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dInfusionTotal
-                    CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
                     CType(.FindControl("hddr_txtTotalInOutBalance"), System.Web.UI.HtmlControls.HtmlInputText).Value = dBalance
                     CType(.FindControl("txtIntakeNGT"), System.Web.UI.HtmlControls.HtmlInputText).Value = dIntakeNGT
 

@@ -66,7 +66,6 @@ Partial Public Class NS_IntakeOutputEntry
             Dim objInpatientDomain As New Cylaza.Sysatro.CAS.Domain.InPatientBLL
             Dim dt As DataTable
             Dim strAge As String = ""
-            dt = New DataTable
             ' A missing IpNo or Pt_No query value is Nothing, and ToString on it throws into the
             ' Catch below.
             dt = objInpatientDomain.GetInPatientInfo(Request.QueryString("IpNo").ToString())
@@ -197,7 +196,6 @@ Partial Public Class NS_IntakeOutputEntry
             Else
                 CType(ctl.FindControl("hddr_txtDate"), HtmlInputText).Value = DateTime.Now.AddDays(-1).Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) + "-" + DateTime.Now.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
             End If
-            ctl = Nothing
             'grid header Control
             ctl = RptHead.Controls(0).Controls(0)
             If StartDtTodayEnd <= StartDtNow And StartDtNow < StartDtNextEnd Then
@@ -205,7 +203,6 @@ Partial Public Class NS_IntakeOutputEntry
             Else
                 CType(ctl.FindControl("hddr_txtDate"), HtmlInputText).Value = DateTime.Now.AddDays(-1).Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture) + "-" + DateTime.Now.Date.ToString("dd/MM/yyyy", CultureInfo.InvariantCulture)
             End If
-            ctl = Nothing
             'End Grid Header Control
         Catch ex As Exception
             objGen.AddToLogFile("Method : " + System.Reflection.MethodBase.GetCurrentMethod().Name + " , Exception: " + ex.Message + " Exception Path : " + HttpContext.Current.Request.RawUrl, ex, "", "")
