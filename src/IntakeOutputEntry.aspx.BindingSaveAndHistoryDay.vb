@@ -94,7 +94,7 @@ Partial Public Class NS_IntakeOutputEntry
                 thBladderIn.Visible = True
                 thBladderIn.ColSpan = 2
                 thBladderOut.Visible = True
-                thBladderIn.ColSpan = 2
+                thBladderOut.ColSpan = 2
 
                 thrtBladderInItem.Visible = True
                 thrtBladderOutItem.Visible = True

@@ -60,9 +60,6 @@ Partial Class NS_IntakeOutputEntry
             Dim thBladderIn As HtmlTableCell = CType(e.Item.FindControl("thBladderIn"), HtmlTableCell)
             Dim thrtBladderInItem As HtmlTableCell = CType(e.Item.FindControl("thrtBladderInItem"), HtmlTableCell)
             Dim thrtBladderOutItem As HtmlTableCell = CType(e.Item.FindControl("thrtBladderOutItem"), HtmlTableCell)
-            ' This looks up the same "thBladderIn" cell as thBladderIn, so both variables change
-            ' one cell.
-            Dim thBladderInHeader As HtmlTableCell = CType(e.Item.FindControl("thBladderIn"), HtmlTableCell)
             Dim thBldderOut As HtmlTableCell = CType(e.Item.FindControl("thBldderOut"), HtmlTableCell)
             Dim hdrBladderItemIn As HtmlTableCell = CType(e.Item.FindControl("hdrBladderItemIn"), HtmlTableCell)
             Dim hdrBladdermlIn As HtmlTableCell = CType(e.Item.FindControl("hdrBladdermlIn"), HtmlTableCell)
@@ -74,8 +71,7 @@ Partial Class NS_IntakeOutputEntry
                 thrtBladderInItem.Visible = True
                 thrtBladderOutItem.Visible = True
                 thBladderIn.Visible = True
-                thBladderInHeader.Visible = True
-                thBladderInHeader.ColSpan = 2
+                thBladderIn.ColSpan = 2
                 thBldderOut.Visible = True
                 thBldderOut.ColSpan = 2
                 hdrBladderItemIn.Visible = True
@@ -90,7 +86,6 @@ Partial Class NS_IntakeOutputEntry
                 thBladderIn.Visible = False
                 thrtBladderInItem.Visible = False
                 thrtBladderOutItem.Visible = False
-                thBladderInHeader.Visible = False
                 thBldderOut.Visible = False
                 hdrBladderItemIn.Visible = False
                 hdrBladdermlIn.Visible = False
