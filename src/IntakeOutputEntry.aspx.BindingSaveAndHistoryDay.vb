@@ -10,14 +10,6 @@ Imports Cylaza.Sysatro.CAS.Domain
 Partial Public Class NS_IntakeOutputEntry
     Inherits System.Web.UI.Page
 
-#Region "Controls & Variables"
-
-    'Input hidden fields
-
-
-#End Region
-
-
 #Region "Repeater Events"
 
     ''' <summary>
