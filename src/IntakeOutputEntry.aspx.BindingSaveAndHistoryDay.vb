@@ -234,7 +234,7 @@ Partial Public Class NS_IntakeOutputEntry
             Dim objdto As New IntakeOutputDto
             Dim objBLL As New IntakeOutputBLL
             Dim strSelDate As String = ""
-            Dim dblInTranflow As Double = 0
+            Dim dblInfusionTotal As Double = 0
 
             Dim dtInfusion As DataTable
             Select Case e.CommandName
@@ -310,7 +310,7 @@ Partial Public Class NS_IntakeOutputEntry
 
                         dtInfusion = objBLL.GetInfutionforIntake(objdto.INDATE, objdto.INDATE.AddDays(1), Request("IpNo"), objdto.SLNO)
                         Dim dblInOralItem, dbltotforparent, dbltotforOther, dbltotOutDrain As Double
-                        Dim dblUrineOut, dbltotOutStat, dblTotOtherOutStat, dblNGTOutTot As Double
+                        Dim dblUrineOut, dbltotOtherOut, dblTotOtherOutItem, dblNGTOutTot As Double
                         Dim dblBladderIn, dblBladderOut As Double
                         Dim dblItemBal As Double
 
@@ -322,10 +322,10 @@ Partial Public Class NS_IntakeOutputEntry
                             dblInOralItem = 0
                             dbltotforparent = 0
                             dbltotforOther = 0
-                            dbltotOutStat = 0
+                            dbltotOtherOut = 0
                             dbltotOutDrain = 0
                             dblUrineOut = 0
-                            dblTotOtherOutStat = 0
+                            dblTotOtherOutItem = 0
                             dblItemBal = 0
                             dblNGTOutTot = 0
                             dblBladderIn = 0
@@ -380,7 +380,7 @@ Partial Public Class NS_IntakeOutputEntry
                             drEntrytbl.Item("OtherInItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_OTH")
                             dbltotforOther = dbltotforOther + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("VALUE_OTH"))
                             drEntrytbl.Item("OtherOutVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_NGT")
-                            dbltotOutStat = dbltotOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_NGT"))
+                            dbltotOtherOut = dbltotOtherOut + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_NGT"))
                             drEntrytbl.Item("DrainOutVal1") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN1")
                             dbltotOutDrain = dbltotOutDrain + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN1"))
                             drEntrytbl.Item("DrainOutVal2") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_DRAIN2")
@@ -400,7 +400,7 @@ Partial Public Class NS_IntakeOutputEntry
                                 drEntrytbl.Item("OtherOutItemCode") = ""
                             End If
                             drEntrytbl.Item("OtherOutItemVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHVALUE")
-                            dblTotOtherOutStat = dblTotOtherOutStat + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHVALUE"))
+                            dblTotOtherOutItem = dblTotOtherOutItem + Convert.ToDouble(dtEntryDetailrepeat.Rows(entryIndex).Item("OUT_OTHVALUE"))
 
                             If Not IsDBNull(dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")) Then
                                 drEntrytbl.Item("NGTOutVal") = dtEntryDetailrepeat.Rows(entryIndex).Item("NGTOUT")
@@ -438,11 +438,11 @@ Partial Public Class NS_IntakeOutputEntry
                             ' Intake (oral, parenteral, other, bladder in, NGT) minus output (the
                             ' remaining amounts). For example, 200 + 100 + 0 + 0 + 0 − (0 + 50 +
                             ' 150 + 0 + 0 + 0) = 100.
-                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblBladderIn + dblNGTIntake - (dbltotOutStat + dbltotOutDrain + dblUrineOut + dblTotOtherOutStat + dblNGTOutTot + dblBladderOut)
+                            dblItemBal = dblInOralItem + dbltotforparent + dbltotforOther + dblBladderIn + dblNGTIntake - (dbltotOtherOut + dbltotOutDrain + dblUrineOut + dblTotOtherOutItem + dblNGTOutTot + dblBladderOut)
 
                             drEntrytbl.Item("ItemInOutBal") = dblItemBal
                             drEntrytbl.Item("InTotal") = dblInOralItem + dbltotforparent + dbltotforOther + dblBladderIn + dblNGTIntake
-                            drEntrytbl.Item("OutTotal") = dbltotOutStat + dbltotOutDrain + dblUrineOut + dblTotOtherOutStat + dblNGTOutTot + dblBladderOut
+                            drEntrytbl.Item("OutTotal") = dbltotOtherOut + dbltotOutDrain + dblUrineOut + dblTotOtherOutItem + dblNGTOutTot + dblBladderOut
                             drEntrytbl.Item("Remarks") = dtEntryDetailrepeat.Rows(entryIndex).Item("IOC_REMARKS")
                             tblEntryRepeat.Rows.Add(drEntrytbl)
                         Next
@@ -542,17 +542,17 @@ Partial Public Class NS_IntakeOutputEntry
                         ' chosen day up to 05:59:00 AM on the next.
                         Dim dtBeginDateTime As DateTime = CStr(objdto.INDATE) & " 06:00:00 " & "AM"
                         Dim dtEndDateTime As DateTime = CStr(objdto.INDATE.AddDays(1)) & " 05:59:00 " & "AM"
-                        dblInTranflow = objBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString().Trim(), dtBeginDateTime, dtEndDateTime, False)
+                        dblInfusionTotal = objBLL.GetTotalInfusionTransQty(Request.QueryString("IpNo").ToString().Trim(), dtBeginDateTime, dtEndDateTime, False)
                         With rptr_InOutEntry.Controls(0).Controls(0)
                             CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                             If Not dtInout Is Nothing AndAlso dtInout.Rows.Count <> 0 Then
-                                CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInTranflow
+                                CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInfusionTotal
                             End If
                         End With
                         With RptHead.Controls(0).Controls(0)
                             CType(.FindControl("hddr_txtDate"), HtmlInputText).Value = hidSelDate.Value & "-" & objdto.INDATE.AddDays(1).ToString("dd/MM/yyyy", System.Globalization.CultureInfo.InvariantCulture)
                             If Not dtInout Is Nothing AndAlso dtInout.Rows.Count <> 0 Then
-                                CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInTranflow
+                                CType(.FindControl("hddr_txtInsfTransBalance"), HtmlInputText).Value = dblInfusionTotal
                             End If
                         End With
                         ' Only stored entry rows decide the mode; a day with infusions but no
